@@ -1,16 +1,5 @@
 Partial Module C_GEN
     ''' <summary>
-    ''' Matches the example in the pcb descr text, which is typed by hand and does not follow a
-    ''' change to this constant.
-    ''' </summary>
-    Public Const pcb_MMC81 As UShort = 20
-    ''' <summary>
-    ''' Equal to the Case 4 selector in Vc_Assignments and to the example in the modul descr, so
-    ''' passing MMC fills the Case 4 list. The descr text is typed by hand and does not follow a
-    ''' change to this constant.
-    ''' </summary>
-    Public Const MMC As UShort = 4
-    ''' <summary>
     ''' An upper bound of 256 gives 257 slots, 0 to 256; the lists in Vc_Assignments reach index 79
     ''' at most.
     ''' </summary>

@@ -317,4 +317,74 @@ Partial Module C_GEN
 
     End Sub
 
+    ''' <summary>
+    ''' Follows the same rules as Vs_Assignments for the Vf area. No kind names its slots, so the
+    ''' table is left unchanged.
+    ''' </summary>
+    Public Sub Vf_Assignments(ByVal mm As Integer)
+        Select Case mm
+            Case 0, 1, 3
+            Case 2, 4, 5
+            Case 6
+            Case 16, 17, 18
+        End Select
+
+    End Sub
+
+    ''' <summary>
+    ''' Follows the same rules as Vs_Assignments for the Pc area. No kind names its slots, so the
+    ''' table is left unchanged.
+    ''' </summary>
+    Public Sub Pc_Assignments(ByVal mm As Integer)
+        Select Case mm
+            Case 0, 1, 3
+            Case 2, 4, 5
+            Case 6
+            Case 16, 17, 18
+        End Select
+
+    End Sub
+
+    ''' <summary>
+    ''' Follows the same rules as Vs_Assignments for the Ps area. No kind names its slots, so the
+    ''' table is left unchanged.
+    ''' </summary>
+    Public Sub Ps_Assignments(ByVal mm As Integer)
+        Select Case mm
+            Case 0, 1, 3
+            Case 2, 4, 5
+            Case 6
+            Case 16, 17, 18
+        End Select
+
+    End Sub
+
+    ''' <summary>
+    ''' Follows the same rules as Vs_Assignments for the Pl area. No kind names its slots, so the
+    ''' table is left unchanged.
+    ''' </summary>
+    Public Sub Pl_Assignments(ByVal mm As Integer)
+        Select Case mm
+            Case 0, 1, 3
+            Case 2, 4, 5
+            Case 6
+            Case 16, 17, 18
+        End Select
+
+    End Sub
+
+    ''' <summary>
+    ''' Follows the same rules as Vs_Assignments for the Pf area. No kind names its slots, so the
+    ''' table is left unchanged.
+    ''' </summary>
+    Public Sub Pf_Assignments(ByVal mm As Integer)
+        Select Case mm
+            Case 0, 1, 3
+            Case 2, 4, 5
+            Case 6
+            Case 16, 17, 18
+        End Select
+
+    End Sub
+
 End Module

@@ -60,6 +60,10 @@ Partial Module C_GEN
     ''' entries after the failing one stay unfilled. Each index appears once here; a repeated index
     ''' would let the later block overwrite the earlier one's code and text.
     ''' </summary>
+    Public Sub SIP_Param_Clear()
+        Array.Clear(SIP_Param, 0, SIP_Param.Length)
+    End Sub
+
     Public Sub SIP_Param_Assignments()
         ' The With blocks write straight into the array element. Reading an element into a local,
         ' filling it and not storing it back would leave the table unchanged, because Param_Record

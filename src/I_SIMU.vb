@@ -7,6 +7,9 @@ Module I_SIMU
     Private Sim_master_mi As Integer
     Private Simulate_modul(127) As Boolean
     Private refresh_temperature As Long
+    ' Units A to D are 1 to 4; a sensor status of 0 means no alarm.
+    Public Const NO_MAX_MODULS As Integer = 4
+    Public Const ALM_OK As Byte = 0
 
     Public Sub Init_Simulated_TORRIREL()
 
@@ -215,36 +218,36 @@ Module I_SIMU
                 Select Case ctrl
 
                     Case 0
-                        CoolM = GetFunInt(inetK, 16, CAN_tcntrl1)
-                        Tmin = GetFunInt(inetK, 16, CAN_cool1)
-                        Tmax = GetFunInt(inetK, 16, CAN_boil1)
-                        Tset = I_CAN.GetFun(inetK, 16, CAN_tset1)
-                        delta_T = GetFun(inetK, 16, CAN_dT1)
-                        inc_fun = I_CAN.GetFun(inetK, 16, CAN_incr1)
+                        CoolM = GetFunInt(inetK, 16, FUN_C1_stat)
+                        Tmin = GetFunInt(inetK, 16, FUN_Llim_1)
+                        Tmax = GetFunInt(inetK, 16, FUN_Ulim_1)
+                        Tset = I_CAN.GetFun(inetK, 16, FUN_Wiso_1)
+                        delta_T = GetFun(inetK, 16, FUN_Wdyn_1)
+                        inc_fun = I_CAN.GetFun(inetK, 16, FUN_Incr_1)
 
                     Case 1
-                        CoolM = GetFunInt(inetK, 16, CAN_tcntrl2)
-                        Tmin = GetFunInt(inetK, 16, CAN_cool2)
-                        Tmax = GetFunInt(inetK, 16, CAN_boil2)
-                        Tset = I_CAN.GetFun(inetK, 16, CAN_tset2)
-                        delta_T = GetFun(inetK, 16, CAN_dT2)
-                        inc_fun = I_CAN.GetFun(inetK, 16, CAN_incr2)
+                        CoolM = GetFunInt(inetK, 16, FUN_C2_stat)
+                        Tmin = GetFunInt(inetK, 16, FUN_Llim_2)
+                        Tmax = GetFunInt(inetK, 16, FUN_Ulim_2)
+                        Tset = I_CAN.GetFun(inetK, 16, FUN_Wiso_2)
+                        delta_T = GetFun(inetK, 16, FUN_Wdyn_2)
+                        inc_fun = I_CAN.GetFun(inetK, 16, FUN_Incr_2)
 
                     Case 2
-                        CoolM = GetFunInt(inetK, 16, CAN_tcntrl3)
-                        Tmin = GetFunInt(inetK, 16, CAN_cool3)
-                        Tmax = GetFunInt(inetK, 16, CAN_boil3)
-                        Tset = I_CAN.GetFun(inetK, 16, CAN_tset3)
-                        delta_T = GetFun(inetK, 16, CAN_dT3)
-                        inc_fun = I_CAN.GetFun(inetK, 16, CAN_incr3)
+                        CoolM = GetFunInt(inetK, 16, FUN_C3_stat)
+                        Tmin = GetFunInt(inetK, 16, FUN_Llim_3)
+                        Tmax = GetFunInt(inetK, 16, FUN_Ulim_3)
+                        Tset = I_CAN.GetFun(inetK, 16, FUN_Wiso_3)
+                        delta_T = GetFun(inetK, 16, FUN_Wdyn_3)
+                        inc_fun = I_CAN.GetFun(inetK, 16, FUN_Incr_3)
 
                     Case 3
-                        CoolM = GetFunInt(inetK, 16, CAN_tcntrl4)
-                        Tmin = GetFunInt(inetK, 16, CAN_cool4)
-                        Tmax = GetFunInt(inetK, 16, CAN_boil4)
-                        Tset = I_CAN.GetFun(inetK, 16, CAN_tset4)
-                        delta_T = GetFun(inetK, 16, CAN_dT4)
-                        inc_fun = I_CAN.GetFun(inetK, 16, CAN_incr4)
+                        CoolM = GetFunInt(inetK, 16, FUN_C4_stat)
+                        Tmin = GetFunInt(inetK, 16, FUN_Llim_4)
+                        Tmax = GetFunInt(inetK, 16, FUN_Ulim_4)
+                        Tset = I_CAN.GetFun(inetK, 16, FUN_Wiso_4)
+                        delta_T = GetFun(inetK, 16, FUN_Wdyn_4)
+                        inc_fun = I_CAN.GetFun(inetK, 16, FUN_Incr_4)
 
                 End Select
                 ' A reading outside Tmin to Tmax forces mode 1 for this pass, whatever the
@@ -288,20 +291,20 @@ Module I_SIMU
 
                 Select Case ctrl
                     Case 0
-                        SetFun(inetK, 16, CAN_cntrl1, CObj(CoolM))
-                        SetFun(inetK, 16, CAN_dT1, CObj(delta_T))
+                        SetFun(inetK, 16, FUN_C1_stat, CObj(CoolM))
+                        SetFun(inetK, 16, FUN_Wdyn_1, CObj(delta_T))
 
                     Case 1
-                        SetFun(inetK, 16, CAN_cntrl2, CObj(CoolM))
-                        SetFun(inetK, 16, CAN_dT2, CObj(delta_T))
+                        SetFun(inetK, 16, FUN_C2_stat, CObj(CoolM))
+                        SetFun(inetK, 16, FUN_Wdyn_2, CObj(delta_T))
 
                     Case 2
-                        SetFun(inetK, 16, CAN_cntrl3, CObj(CoolM))
-                        SetFun(inetK, 16, CAN_dT3, CObj(delta_T))
+                        SetFun(inetK, 16, FUN_C3_stat, CObj(CoolM))
+                        SetFun(inetK, 16, FUN_Wdyn_3, CObj(delta_T))
 
                     Case 3
-                        SetFun(inetK, 16, CAN_cntrl4, CObj(CoolM))
-                        SetFun(inetK, 16, CAN_dT4, CObj(delta_T))
+                        SetFun(inetK, 16, FUN_C4_stat, CObj(CoolM))
+                        SetFun(inetK, 16, FUN_Wdyn_4, CObj(delta_T))
                 End Select
 
                 ' The temperature closes a tenth of the gap on each pass. Example: Tval 20 with
@@ -335,9 +338,9 @@ Module I_SIMU
                         temp_alarm = True
                         temp_display = S8_FILE.Hitem(inetK, gi).icrec
                         If temp_display = 16 Then
-                            dYdt = GetFun(inetK, 16, CAN_powerLimit)
+                            dYdt = GetFun(inetK, 16, FUN_P1_20mA)
                         Else
-                            dYdt = (0.98 * GetFun(inetK, 16, CAN_powermeasured))
+                            dYdt = (0.98 * GetFun(inetK, 16, FUN_P2_20mA))
                         End If
                         ' Power is zeroed outside the band from 0.2 * Tset + 20 to 0.5 * Tset +
                         ' 20. For Tset 200 that band is 60 to 120.

@@ -793,7 +793,7 @@ Partial Public Class S8_ADJ
     '****************************************************************************************
     Private Sub MnuOffset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuOffset.Click
         ' Adjustment needs real CAN traffic, so it is refused in simulation mode.
-        If commState = CommStates.Simulate Then
+        If commState = cSimulated Then
             MsgBox("This function can not be simulated.", MsgBoxStyle.Information, "")
             Exit Sub
         End If
@@ -818,7 +818,7 @@ Partial Public Class S8_ADJ
     '* Function Name : MnuFeCuNi_Click()                                                    *
     '****************************************************************************************
     Private Sub MnuFeCuNi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuFeCuNi.Click
-        If commState = CommStates.Simulate Then
+        If commState = cSimulated Then
             MsgBox("This function can not be simulated.", MsgBoxStyle.Information, "")
             Exit Sub
         End If
@@ -842,7 +842,7 @@ Partial Public Class S8_ADJ
     '* Function Name : MnuNiCrNi_Click()                                                    *
     '****************************************************************************************
     Private Sub MnuNiCrNi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuNiCrNi.Click
-        If commState = CommStates.Simulate Then
+        If commState = cSimulated Then
             MsgBox("This function can not be simulated.", MsgBoxStyle.Information, "")
             Exit Sub
         End If
@@ -861,7 +861,7 @@ Partial Public Class S8_ADJ
     End Sub
 
     Private Sub MnuPressure_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuPressure.Click
-        If commState = CommStates.Simulate Then
+        If commState = cSimulated Then
             MsgBox("This function can not be simulated.", MsgBoxStyle.Information, "")
             Exit Sub
         End If

@@ -17,6 +17,11 @@ Public Class S8_CLIP
     ''' </summary>
     Dim csel(32) As Integer
     Dim valid(32) As Boolean
+    Const nC As Integer = Max_Hitem
+    Const [cType] As UShort = iCtrl
+    Const rType As UShort = iTref
+    Const TLType As UShort = iTemp
+    Const PType As UShort = iPress
 
     Private Sub S8_CLIP_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         On Error Resume Next

@@ -35,6 +35,7 @@ Module S8_FILE
     Public Const Start_CRec As Integer = 500        'Rest bis 3840k =ca 1880  ( 7200 Record-Recno)
 
     Public Const Max_Hitem As Integer = 31          '  1 header + 31 items
+    Public Const NO_MAX_ITM As Integer = Max_Hitem + 1
     Public Const Max_Hscal As Integer = 7           '   max Scales
     Public Const Max_Hnote As Integer = 49          '  max Notes
     Public Const Max_Hprog As Integer = 19          '  max Prog steps
@@ -225,6 +226,15 @@ Module S8_FILE
         Public status As Short
         Public progname As String
     End Structure
+    ''' <summary>
+    ''' Status of a program step: -1 cleared, then the controller status that S8_MAIN sends.
+    ''' </summary>
+    Public Enum eProgStatus As Short
+        undefined = -1
+        off = 0
+        iso = 2
+        dyn = rec_end
+    End Enum
     Public Hprog(4, Max_Hprog) As Prog_Record
     Public tmpProg(Max_Hprog) As Prog_Record
 

@@ -174,6 +174,13 @@ Module S8_GBL
     Public Const cCali_final As UShort = 2
     Public Const cCalibrated As UShort = 3
     Public Const cTxRef As UShort = 4
+    Public Enum Cal_Type As UShort
+        NOT_CALIBRATED = cCali_undef
+        OFFSET = cCali_zero
+        GAIN = cCali_final
+        GainOffset = cCalibrated
+        FIXED_Tref = cTxRef
+    End Enum
 
     '---------------------------------------------------------------------------------
     Public NextHeartbeat As Long
@@ -609,6 +616,14 @@ Module S8_GBL
     Public defaultHeight As Integer
 
     Public next_branch As Short
+    Public Enum eBranch As Short
+        exit_branch = 0     ' leave at once
+    End Enum
+    ' Controller status words, as S8_MAIN sends them: off, limit, iso, dyn.
+    Public Const WORD0 As Short = 0
+    Public Const WORD1 As Short = 1
+    Public Const WORD2 As Short = 2
+    Public Const WORD3 As Short = 3
 
     '----------------------------------------------------------------------
     Public myFont As Font

@@ -143,7 +143,7 @@ Public Class S8_INFO
         txt_signature.Text = SIP_Header.signature
         ' Only when one of these rights checks passes is myParFile replaced by a generated name.
         ' Otherwise the label keeps the name set beforehand, which is empty after load.
-        If Get_MELLALIO_rights(SIP_Header.company) Or Get_RTC_rights(SIP_Header.company) Then
+        If Get_CAG_rights(SIP_Header.company) Or Get_RTC_rights(SIP_Header.company) Then
             myParFile = Create_ParFilename() + ".par"
         End If
         lb_filename.Text = "  " + myParFile

@@ -246,7 +246,7 @@ Friend Class S8_LOAD
         LbCnt.Text = "" : PnlStart.Visible = False : Me.Refresh()
 
         Dim plant As String = datPlant.Trim.ToUpper
-        MELLALIO_rights = Get_MELLALIO_rights(plant)
+        MELLALIO_rights = Get_CAG_rights(plant)
         RTC_rights = Get_RTC_rights(plant)
 
         If viewer Then

@@ -17,6 +17,12 @@ Module S8_PARAM
     '////////////////////////////////////////////////////////////////////////////////
 
 #Region "Module-global Variables"
+    ''' <summary>
+    ''' Module code written into and checked in the .par header (App_module).
+    ''' </summary>
+    Public Enum ModType As UShort
+        Mbase = 2
+    End Enum
 
 #Region "Bytestreams"
     ' Stream for Input to SIP Parameter file

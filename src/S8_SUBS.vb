@@ -273,11 +273,11 @@ Module S8_SUBS
         Dim n_out As String = ""
         Try
             If Abs(nn) > 100 Then
-                n_out = VB6.Format(nn, "######0")
+                n_out = Format(nn, "######0")
             ElseIf Abs(nn) > 10 Then
-                n_out = VB6.Format(nn, "####0.0")
+                n_out = Format(nn, "####0.0")
             Else
-                n_out = VB6.Format(nn, "###0.00")
+                n_out = Format(nn, "###0.00")
             End If
         Catch ex As Exception
         End Try
@@ -291,11 +291,11 @@ Module S8_SUBS
         Dim n_out As String = ""
         Try
             If Abs(nn) > 1000 Then
-                n_out = VB6.Format(nn, "######0")
+                n_out = Format(nn, "######0")
             ElseIf Abs(nn) > 100 Then
-                n_out = VB6.Format(nn, "####0.0")
+                n_out = Format(nn, "####0.0")
             Else
-                n_out = VB6.Format(nn, "###0.00")
+                n_out = Format(nn, "###0.00")
             End If
         Catch ex As Exception
         End Try
@@ -309,9 +309,9 @@ Module S8_SUBS
             ' OverflowException is caught and an empty string is returned. For example, 2 gives
             ' "2", 2.5 gives "2.5" and 2.345 gives "2.35".
             If CInt(nn) = nn Then
-                n_out = VB6.Format(nn, "#####0")
+                n_out = Format(nn, "#####0")
             Else
-                n_out = VB6.Format(nn, "###0.0#")
+                n_out = Format(nn, "###0.0#")
             End If
         Catch ex As Exception
         End Try
@@ -321,7 +321,7 @@ Module S8_SUBS
     Public Function NumFormInteger(ByVal nn As Double) As String
         Dim n_out As String = ""
         Try
-            n_out = VB6.Format(nn, "#####0")
+            n_out = Format(nn, "#####0")
         Catch ex As Exception
         End Try
         Return n_out
@@ -338,9 +338,9 @@ Module S8_SUBS
             n0 = Math.Round(nn, 0)
             n1 = Math.Round(nn, 1)
             If n0 = n1 Then
-                n_out = VB6.Format(nn, "#####0")
+                n_out = Format(nn, "#####0")
             Else
-                n_out = VB6.Format(nn, "####0.0")
+                n_out = Format(nn, "####0.0")
             End If
         Catch ex As Exception
         End Try
@@ -383,7 +383,7 @@ Module S8_SUBS
 
         Dim vrs, vrRef As String
 
-        vrs = VB6.Format(Hex(ActVer), "0000")
+        vrs = Hex(ActVer).PadLeft(4, "0"c)
 
         If Val(Left(vrs, 2)) > 80 Then
             vrs = "19" + vrs

@@ -349,7 +349,7 @@ Module S8_USER
 
             ' Cleared first so the rights are granted only after a file passes both the computer
             ' and checksum checks.
-            CAG_rights = False
+            MELLALIO_rights = False
             RTC_rights = False
 
             ' User file depends on the CAN-ID (1 - 255)
@@ -419,7 +419,7 @@ Module S8_USER
             ElseIf ok And datChecksum = readChecksum Then
                 USER_Read_File = True
                 plant = datPlant.Trim.ToUpper
-                CAG_rights = Get_CAG_rights(plant)
+                MELLALIO_rights = Get_CAG_rights(plant)
                 RTC_rights = Get_RTC_rights(plant)
             Else
                 USER_Read_File = False

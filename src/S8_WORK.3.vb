@@ -59,6 +59,7 @@ Partial Public Class S8_WORK
 
     Private Sub Refresh_Table()
         Dim ritem As Integer
+        Dim lrow As Integer
         Dim LTypeB As Boolean = True
         Dim dnCol As Color, efrCol As Color
         Dim txtCol As Color
@@ -162,6 +163,7 @@ Partial Public Class S8_WORK
     Private Sub Refresh_Actual()
         Dim ritem As Integer
         Dim rfun As Integer
+        Dim lrow As Integer
         Dim rval As String = ""
 
         On Error Resume Next
