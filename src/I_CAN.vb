@@ -1640,7 +1640,7 @@ Friend Module I_CAN
         Dim i As Integer
         ' Same conversion and framing as SendFan, with the write code taken from the parameter
         ' type: 0, 4, 8 or &HC. ReadFun uses this value plus &H40. The image copy is written from
-        ' single_val, which stays 0 unless vnum is a Double or Single.
+        ' vnum, as in simulated mode.
         Dim FunTyp, FunIdx As Integer
         Dim cs, ch As Integer
         Dim DLCtax As Integer
@@ -1750,7 +1750,7 @@ Friend Module I_CAN
             '
             If comm = ok Then
                 ' Only a frame that went out updates the image.
-                SetFun(1, mi, sFUN, single_val)
+                SetFun(1, mi, sFUN, vnum)
             End If
         ElseIf commState = cSimulated And comm = ok Then
             Dim mno As Integer = Get_mno(mi)
