@@ -870,8 +870,8 @@ Friend Class C_SIP
 
 	Private Sub cmdParamPrint_Click(sender As System.Object, e As System.EventArgs) Handles cmdParamPrint.Click
 		cmdParamPrint.Enabled = False
-		' With SIP_Param_max = 100 this gives 1 + 2 = 3 pages.
-		Dim pages As Integer = 1 + Int(SIP_Param_max / 44)
+		' With SIP_Param_max = 100 this gives 3 pages, with 88 two.
+		Dim pages As Integer = (SIP_Param_max + 43) \ 44
 		Get_Info()
 		Print_Document(120, pages, datPlant)
 		cmdParamPrint.Enabled = True

@@ -26,7 +26,7 @@ Partial Public Class S8_ADJ
 	'---------------------------------------------------------------------------------------
 	' Load event of S8_ADJ
 	'
-	Private Sub S8_ADJ_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub S8_ADJ_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 		'---------------------------------------------------------------------------------------
 		' 09.08.2005 colors for panels
 		' 20.09.2005 move the form to main screen
@@ -78,6 +78,12 @@ Partial Public Class S8_ADJ
 
 		Call Init_Table()
 
+		' channels 0 to 17 (16 thermocouples, 2 pressures); adj_* for the 16 thermocouples
+		ReDim ch_def(17), ch_cali(17), ch_gain(17), ch_offset(17), adjust(17), offset(17), gain(17)
+		ReDim adj_selected(15), adj_offset(15), adj_gain(15), adj_cnt(15)
+		Lin_FeCuNi = Lin_Table(AddressOf Emf_FeCuNi)
+		Lin_NiCrNi = Lin_Table(AddressOf Emf_NiCrNi)
+
 		' Step 2 and Chann_function -1 are the idle state that the cancel handlers also return to.
 		adj_step = 2
 		Chann_function = -1
@@ -94,7 +100,7 @@ Partial Public Class S8_ADJ
 	'---------------------------------------------------------------------------------------
 	' Formunload event of S8_ADJ
 	'
-	Private Sub S8_ADJ_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs)
+	Private Sub S8_ADJ_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
 		'---------------------------------------------------------------------------------------
 		' 06.02.2010 password
 		' 31.01.2012 correct error
@@ -105,6 +111,47 @@ Partial Public Class S8_ADJ
 		S8_GBL.psw = prev_psw
 
 	End Sub
+	'---------------------------------------------------------------------------------------
+	' Linearisation for the final value adjustment, in the units of TK_final_store: 20 per °C,
+	' entry cc for T = 0.8 * cc °C, 0 to 1000 °C. The gain there divides the raw signal by
+	' 20 * final - 20 * Tx_ref - lin, so 20 * T - lin(cc) must be the thermocouple voltage E(T)
+	' in the same units: lin(cc) = 20 * (T - E(T) / S0), with E the ITS-90 reference function
+	' of the type (IEC 60584-1, NIST) and S0 = dE/dT at 0 °C, its sensitivity at the cold end.
+	' For example type J: lin = 0, -92, -874, -3006 at 0, 100, 500, 1000 °C.
+	'
+	Private Function Lin_Table(ByVal Emf As Func(Of Double, Double)) As Short()
+		Dim tab(1250) As Short
+		Dim S0 As Double = (Emf(0.001) - Emf(0)) / 0.001
+		Dim T As Double
+		For cc As Integer = 0 To 1250
+			T = 0.8 * cc
+			tab(cc) = CShort(Math.Round(20 * (T - (Emf(T) - Emf(0)) / S0)))
+		Next
+		Return tab
+	End Function
+
+	' Type J (Fe-CuNi) reference function, µV, 0 to 1200 °C
+	Private Function Emf_FeCuNi(ByVal T As Double) As Double
+		Dim c() As Double
+		If T <= 760 Then
+			c = {0, 50.381187815, 0.03047583693, -0.0000856810657, 0.00000013228195295, -1.7052958337E-10, 2.0948090697E-13, -1.2538395336E-16, 1.5631725697E-20}
+		Else
+			c = {296456.25681, -1497.6127786, 3.1787103924, -0.0031847686701, 0.0000015720819004, -3.0691369056E-10}
+		End If
+		Return Poly(c, T)
+	End Function
+
+	' Type K (NiCr-Ni) reference function, µV, 0 to 1372 °C
+	Private Function Emf_NiCrNi(ByVal T As Double) As Double
+		Dim c() As Double = {-17.600413686, 38.921204975, 0.018558770032, -0.000099457592874, 0.00000031840945719, -5.6072844889E-10, 5.6075059059E-13, -3.2020720003E-16, 9.7151147152E-20, -1.2104721275E-23}
+		Return Poly(c, T) + 118.5976 * Math.Exp(-0.0001183432 * (T - 126.9686) ^ 2)
+	End Function
+
+	Private Function Poly(ByVal c() As Double, ByVal T As Double) As Double
+		For i As Integer = c.Length - 1 To 0 Step -1
+			Poly = Poly * T + c(i)
+		Next
+	End Function
 	'---------------------------------------------------------------------------------------
 	' KeyDown event of S8_ADJ
 	'

@@ -345,13 +345,13 @@ Friend Class S8_LOAD
         Style_CanPsel.SelectionBackColor = CanPsel
         Style_CanPsel.SelectionForeColor = Color.White
 
-        Style_TestV = New DataGridViewCellStyle
-        Style_TestV.Alignment = DataGridViewContentAlignment.MiddleCenter
-        Style_TestV.BackColor = TestV
-        Style_TestV.ForeColor = Color.Black
-        Style_TestV.SelectionBackColor = TestV
-        Style_TestV.SelectionForeColor = Color.Black
-        Style_TestV.Font = myFont
+        Style_PropV = New DataGridViewCellStyle
+        Style_PropV.Alignment = DataGridViewContentAlignment.MiddleCenter
+        Style_PropV.BackColor = TestV
+        Style_PropV.ForeColor = Color.Black
+        Style_PropV.SelectionBackColor = TestV
+        Style_PropV.SelectionForeColor = Color.Black
+        Style_PropV.Font = myFont
 
         Style_TestL = New DataGridViewCellStyle
         Style_TestL.Alignment = DataGridViewContentAlignment.MiddleCenter

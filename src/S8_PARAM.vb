@@ -247,9 +247,9 @@ Module S8_PARAM
             Iw.Write(Now.ToOADate)
 
             ' Company C24
-            Write_String(myPos + 20, 24, datPlant)
+            Write_String(myPos + 20, 24, pHeader.company)
             ' Name    C24
-            Write_String(myPos + 20 + 52, 24, datName)
+            Write_String(myPos + 20 + 52, 24, pHeader.signature)
 
             ' record position is incremented by 128 from record to record 
             myPos = 128

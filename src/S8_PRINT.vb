@@ -473,9 +473,9 @@ Module S8_PRINT
         yy = prTop + prDy * 15
         ystep = prDy * 5
         On Error Resume Next
-        ' For example, SIP_Param_max = 100 gives 1 + Int(100/44) = 3 pages. This total is shown in
+        ' For example, SIP_Param_max = 100 gives 3 pages and 88 gives 2. This total is shown in
         ' the footer.
-        pages = 1 + CInt(Int(C_GEN.SIP_Param_max / rows_per_page))
+        pages = (C_GEN.SIP_Param_max + rows_per_page - 1) \ rows_per_page
         If pages > 1 Then
             With myPrinter
                 ' The dialog was given myPrinter as its Document, so this reads the range the user
@@ -487,9 +487,18 @@ Module S8_PRINT
             printfrom = 1
             printto = 1
         End If
-        ' A start page above 1 moves the page counter forward before anything is drawn.
+        ' A start page above 1 moves the page counter forward before anything is drawn, past the
+        ' defined parameters of the pages before it.
         If myPrintPage < printfrom Then
             myPrintPage = printfrom
+            ii = 0
+            For i = 1 To rows_per_page * (printfrom - 1)
+                Do While Not C_GEN.SIP_Param(ii).defined And ii < 1999
+                    ii += 1
+                Loop
+                ii += 1
+            Next
+            last_param = ii
         End If
 
         txt1 = "Torrirel3 - Parameters"

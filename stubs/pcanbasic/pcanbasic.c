@@ -12,7 +12,8 @@
  *   CAN_CMD+&H07 commands (600 setup, 616 restart, 815/816/817 outputs) then &H300F reads 0;
  *   SYNC (&H202) and STAT (&H402) frames broadcast its values, as CAN_Read_Processing counts them;
  *   the flash loader on FOCAN_Ctrl/FOCAN_Data (&H782/&H702) as S8_FLASH drives it.
- * All values are held in memory, starting at 0; only the module's type and revision are preset.
+ * All values are held in memory, starting at 0; preset are only the module's type and revision and
+ * the raw input readings (thermocouples shorted, 20 mA loops) that calibration samples.
  */
 #define _GNU_SOURCE
 #include <dlfcn.h>
@@ -114,6 +115,10 @@ static void preset(void) {
     done = 1;
     put_fun(0x202A, 0x0300);  /* module type: SIP (GetModuleName) */
     put_fun(0x202B, 0x0100);  /* firmware revision */
+    /* raw inputs as wired for calibration (S8_ADJ): shorted thermocouples, 20 mA on the loops */
+    for (int ch = 0; ch < 16; ch++) put_fun(13139 + ch, 1000);
+    put_fun(9059, 3600);
+    put_fun(9060, 3600);
 }
 
 static void stat_frame(uint32_t id, int f) {
