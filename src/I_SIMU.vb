@@ -200,6 +200,10 @@ Module I_SIMU
         CAN.used = True
         CAN.expired = RealTime(10)
 
+        ' The simulated module's SYNC frame arrives on each read pass, as the real one would.
+        CAN_SYNC_Simulated(Sim_master_mi)
+        CAN_Read_Processing()
+
         ' The block runs at most once per RealTime(0.5) interval. Calls in between only refresh
         ' CAN.used and CAN.expired.
         If refresh_temperature < Now.Ticks Then
@@ -522,6 +526,12 @@ Module I_SIMU
         Dim vpic As Integer
 
         On Error Resume Next
+
+        ' The value is read back from the local image that the simulated SendFan writes into.
+        lret = GetFunInt(1, gInet + 8 * gModul, gVPii)
+        clongret = lret And 255
+        iret = (lret << 16) >> 16
+        sngret = GetFun(1, gInet + 8 * gModul, gVPii)
 
         ' gVxPx picks the width: 1 or 4 is one byte, 2 or 5 two bytes, 3 or 6 four bytes, and 7 or
         ' 8 a Single. Multi-byte values are written from CAN_rx(5) onward, most significant first.
