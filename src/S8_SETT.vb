@@ -416,8 +416,9 @@ Public Class S8_SETT
 
     Private Function get_Torrirel(ByVal goBack As Boolean) As Boolean
         On Error Resume Next
-        ' The full path runs unless goBack is True outside step-by-step mode. With TORRIREL 3 it
-        ' also sets datStatus to 50 without a valid driver, or to 60 with one.
+        ' The full path runs unless goBack is True outside step-by-step mode. In the wizard it also
+        ' sets the next step: with TORRIREL 3 datStatus 50 without a valid driver, or 60 with one.
+        ' The tabbed dialog keeps datStatus at 100.
         If Not (goBack And Not step_by_step) Then
             If opt_Torrirel3.Checked Then
                 tmpInterfaceNo = 2
@@ -427,14 +428,14 @@ Public Class S8_SETT
                     I_PEAK.pVersion = I_PEAK.Check_Peak()
                 End If
                 If Not S8_USER.Peak_valid Then
-                    S8_USER.datStatus = 50
+                    If step_by_step Then S8_USER.datStatus = 50
                 Else
-                    S8_USER.datStatus = 60
+                    If step_by_step Then S8_USER.datStatus = 60
                     get_CAN()
                 End If
             Else
                 tmpInterfaceNo = 0
-                S8_USER.datStatus = 90
+                If step_by_step Then S8_USER.datStatus = 90
             End If
         Else
             If opt_Torrirel3.Checked Then tmpInterfaceNo = 2 Else tmpInterfaceNo = 0
