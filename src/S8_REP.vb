@@ -807,7 +807,7 @@ out:
             If pt >= 0 Then Call Convert_Text(pt, 6, Hinfo(Ano).Email)
 
             pt = .Find("#TORRIREL", si, RichTextBoxFinds.None)
-            If pt >= 0 Then Call Convert_Text(pt, 7, Hinfo(Ano).Torrirel)
+            If pt >= 0 Then Call Convert_Text(pt, 9, Hinfo(Ano).Torrirel)
 
             pt = .Find("#PREFIX", si, RichTextBoxFinds.None)
             If pt >= 0 Then Call Convert_Text(pt, 7, Hinfo(Ano).Prefix)
@@ -1038,6 +1038,8 @@ out:
                     .Paste()
                 Else                                      'image not in cb
                     .SelectionColor = ErrCol : .SelectedText = "???"
+                    ' "???" takes three positions, so the other eight tag characters start at ii + 3.
+                    ii = ii + 2
                 End If
                 Clipboard.Clear()   'to avoid system failure message
                 ' Removes "INPUT_nn" (8 characters) after the pasted line image. For example,
