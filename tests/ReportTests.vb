@@ -88,6 +88,21 @@ Public Class ReportTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub ReportPrintsTheTickedPages()
+        NewUnitA()
+        Dim rep As New S8_REP
+        Try
+            ShowReport(rep)
+            CType(rep.Controls.Find("chk_3", True)(0), CheckBox).Checked = False
+            CType(rep.Controls.Find("chk_6", True)(0), CheckBox).Checked = False
+            Dim printed = PrintedPdf(Sub() rep.cmdPrint.PerformClick())
+            Assert.Matches("Pages: +5\n", Pdf("pdfinfo", printed))
+        Finally
+            rep.Dispose()
+        End Try
+    End Sub
+
     <Theory>
     <InlineData("@:definitions", "@:nothing", "missing section")>
     <InlineData("torrirel", "other", "isn't a mask")>
@@ -207,6 +222,58 @@ Public Class ReportTests
             Assert.Equal("2025 - 01", rows("TELBENO.exe"))
             Assert.NotEqual("", rows("OS"))
         End Using
+    End Sub
+
+
+    ''' <summary>
+    ''' Runs a step while print dialogs are confirmed with OK; returns the PDF that the stand-in
+    ''' printer (stubs/printer/start) wrote into ~/PDF.
+    ''' </summary>
+    Private Shared Function PrintedPdf(doStep As Action) As String
+        Dim pdfDir = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
+        Directory.CreateDirectory(pdfDir)
+        Dim before = Directory.GetFiles(pdfDir)
+        Dim t As New Timer With {.Interval = 300}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms
+                                   If f.AcceptButton IsNot Nothing AndAlso f.GetType().Assembly Is GetType(Form).Assembly Then
+                                       CType(f.AcceptButton, Button).PerformClick()
+                                       Exit For
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        doStep()
+        t.Stop()
+        For i = 1 To 60
+            Dim made = Directory.GetFiles(pdfDir).Except(before).ToArray()
+            If made.Length > 0 Then Threading.Thread.Sleep(500) : Return made(0)
+            Threading.Thread.Sleep(250)
+        Next
+        Return Nothing
+    End Function
+
+    Private Shared Function Pdf(tool As String, file As String) As String
+        Dim psi As New Diagnostics.ProcessStartInfo(tool, """" & file & If(tool = "pdftotext", """ -", """")) With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        Using p = Diagnostics.Process.Start(psi)
+            Return p.StandardOutput.ReadToEnd()
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub InfoSheetPrintsToThePdfPrinter()
+        NewUnitA()
+        work_Ano = 0
+        datPlant = "Belnonor AG"
+        Dim info = TELBENO.My.MyProject.Forms.S8_INFO
+        info.Show()
+        Try
+            Dim printed = PrintedPdf(Sub() info.cmdPrint.PerformClick())
+            Assert.Matches("Pages: +1\n", Pdf("pdfinfo", printed))
+            Assert.Contains("Signature", Pdf("pdftotext", printed))
+        Finally
+            info.Close()
+        End Try
     End Sub
 
 End Class
