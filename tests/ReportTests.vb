@@ -14,7 +14,8 @@ Public Class ReportTests
     ''' new .SIP made the way the installation dialog makes it.
     ''' </summary>
     Private Shared Sub NewUnitA()
-        myPath = CreatePath(TestEnv.CopyProgram())
+        Environment.CurrentDirectory = TestEnv.CopyProgram()
+        myPath = CreatePath(Environment.CurrentDirectory)
         Directory.CreateDirectory(myPath & "SIPDAT")
         MScreen = Screen.PrimaryScreen.WorkingArea
         For i = 0 To 4
@@ -167,6 +168,38 @@ Public Class ReportTests
             Assert.True(Ink(plain, 100, 800) > 1000)
             Assert.Equal(0, Ink(plain, 860, 1060))
             Assert.True(Ink(cert, 860, 1060) > 200)
+        Finally
+            info.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub InfoSheetOpensAParFile()
+        NewUnitA()
+        work_Ano = 0
+        SetFun(0, 16, 12889, 12) : SetFun(0, 16, 4745, CInt(Cal_Type.GainOffset))
+        Dim info = TELBENO.My.MyProject.Forms.S8_INFO
+        info.Show()
+        Assert.True(Param_File_Write(myPath & "P014_112.par", 2, SIP_Header, SIP_Param))
+        info.Close()
+        SetFun(0, 16, 4745, CInt(Cal_Type.NOT_CALIBRATED))
+        info = TELBENO.My.MyProject.Forms.S8_INFO
+        info.Show()
+        Try
+            Dim t2 = Function() info.fgInfo.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value).Trim = "T2").Cells(2).Value
+            Assert.Equal("not defined", t2())
+            Dim t As New Timer With {.Interval = 300}
+            AddHandler t.Tick, Sub()
+                                   Dim fopen = Application.OpenForms.OfType(Of S8_FOPEN).FirstOrDefault()
+                                   If fopen Is Nothing OrElse fopen.fgFiles.RowCount = 0 Then Exit Sub
+                                   fopen.fgFiles.CurrentCell = fopen.fgFiles.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value).Trim = "P014_112.par").Cells(0)
+                                   fopen.cmdOpen.PerformClick()
+                               End Sub
+            t.Start()
+            info.cmdOpen.PerformClick()
+            t.Stop()
+            Assert.Equal("P014_112.par", info.lb_filename.Text)
+            Assert.Equal("yes", t2())
         Finally
             info.Close()
         End Try
