@@ -161,6 +161,8 @@ Public Class ReportTests
             Assert.Equal("yes", cali("Tref"))
             Assert.Equal("Tref fixed", cali("T1"))
             Assert.Equal("not defined", cali("T2"))
+            Assert.Contains("sent to the Clipboard", ClosingBoxes(Sub() info.cmdClip.PerformClick()))
+            Assert.Contains("Tref" & vbTab & "- - -" & vbTab & "yes", Clipboard.GetText())
             ' The certificate adds the date and signature line and the address under the table.
             Dim cert = PrintInfoPage()
             SIP_Header.company = "Demo Plant"
