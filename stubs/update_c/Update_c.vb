@@ -9,7 +9,10 @@ Module Update_c
     Sub Main(args As String())
         Dim exe As String = "TELBENO.exe"
         If args.Length > 0 Then exe = args(0).TrimStart("#"c)
-        Dim myPath As String = AppDomain.CurrentDomain.BaseDirectory
+        ' The program starts this file by its own path, with a backslash before the name; the
+        ' folder is taken from that path with either separator.
+        Dim myPath As String = Reflection.Assembly.GetEntryAssembly().Location.Replace("\"c, Path.DirectorySeparatorChar)
+        myPath = Path.GetDirectoryName(Path.GetFullPath(myPath))
         Dim target As String = Path.Combine(myPath, exe)
 
         ' The program ends itself right after starting this one.
