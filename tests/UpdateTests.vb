@@ -8,7 +8,6 @@ Public Class UpdateTests
         Dim prog = TestEnv.NewDir() & "\"
         upd = TestEnv.NewDir() & "\"
         myPath = prog
-        myExeName = "TELBENO"
         Update_Setup_NewFile()
         intranet = upd
         Update_Write_File()
