@@ -17,7 +17,7 @@ Public Class SimulationTests
             tCRec(i).Initialize()
             For j = 0 To 7200 : CRec(i, j).Initialize() : Next
         Next
-        For i = 0 To UBound(Inst) : Inst(i).Initialize() : tmpInst(i).Initialize() : Inst(i).valid = False : Next
+        For i = 0 To UBound(Inst) : Inst(i) = Nothing : Inst(i).Initialize() : tmpInst(i).Initialize() : Next
         ActPath = myPath & "SIPDAT\" : UsrPath = ActPath : PrgPath = ActPath
         For i = 0 To 4 : ActFile(i) = "" : Next
         User_Filename = "User.dat"
