@@ -190,4 +190,50 @@ Public Class SimulationTests
         Assert.Equal(100, datStatus)
     End Sub
 
+    <Fact>
+    Public Sub PidDialogReadsWritesAndRefusesOutOfRange()
+        StartState()
+        InstallUnitA()
+        work_Ano = 1
+        SetFun(1, 16, FUN_cP_1, 2.0F) : SetFun(1, 16, FUN_cI_1, 300S) : SetFun(1, 16, FUN_cD_1, 20S)
+        Dim f As New S8_PID()
+        f.Show()
+        ' The main timer drives the dialog's steps through its Trigger colour.
+        Dim tick = Sub()
+                       f.Trigger.BackColor = If(f.Trigger.BackColor = Drawing.Color.Red, Drawing.Color.Blue, Drawing.Color.Red)
+                   End Sub
+        For i = 1 To 3 : tick() : Next
+        Assert.Equal("2.0", f.txt_cP.Text)
+        Assert.Equal("300", f.txt_cI.Text)
+        Using answer As New BoxAnswerer()
+            f.txt_cP.Text = "200"
+            f.cmdOk.PerformClick()
+            Assert.Equal(1, answer.Count)
+        End Using
+        f.txt_cP.Text = "5" : f.txt_cI.Text = "100" : f.txt_cD.Text = "10"
+        f.cmdOk.PerformClick()
+        For i = 1 To 3 : tick() : Next
+        Assert.True(f.IsDisposed)
+        Assert.Equal(5.0F, GetFun(1, 16, FUN_cP_1))
+        Assert.Equal(100, GetFunInt(1, 16, FUN_cI_1))
+        Assert.Equal(10, GetFunInt(1, 16, FUN_cD_1))
+    End Sub
+
+    <Fact>
+    Public Sub InputDialogRefusesAValueOutOfRange()
+        sInput.header = "Ymax (temperature)" : sInput.label = "°C"
+        sInput.range_min = 0 : sInput.range_max = 1500 : sInput.value = 300
+        Dim f As New ALL_INP()
+        f.Show()
+        f.txtInput.Text = "1600"
+        f.cmdOK.PerformClick()
+        Assert.True(f.lbCheck.Visible)
+        Assert.False(sInput.isNew)
+        Assert.Equal(300.0, sInput.value)
+        f.txtInput.Text = "400"
+        f.cmdOK.PerformClick()
+        Assert.True(sInput.isNew)
+        Assert.Equal(400.0, sInput.value)
+    End Sub
+
 End Class
