@@ -236,4 +236,28 @@ Public Class SimulationTests
         Assert.Equal(400.0, sInput.value)
     End Sub
 
+    <Fact>
+    Public Sub WorkScreenShowsTheChannelsAndWritesEditedDescriptionsBack()
+        StartState()
+        InstallUnitA()
+        ActFile(1) = S8_Filename_Create(1, ActPath)
+        S8_ActFile_Write(1, ActFile(1), True)
+        work_Ano = 1
+        SetFun(1, 16, Hitem(1, 0).fun_Y, 33.3F)
+        do_refresh_Fileinfo = True : do_refresh_Table = True : do_refresh_Actual = True
+        Dim f = TELBENO.My.MyProject.Forms.S8_WORK
+        f.Show()
+        f.Trigger.BackColor = If(f.Trigger.BackColor = Drawing.Color.Red, Drawing.Color.Blue, Drawing.Color.Red)
+        Assert.Equal("C1", f.fgTable.Rows(0).Cells(0).Value)
+        Assert.Equal("controller", f.fgTable.Rows(0).Cells(2).Value)
+        Assert.Contains("33.3", CStr(f.fgTable.Rows(0).Cells(1).Value))
+        Assert.Equal("R6", f.fgTable.Rows(5).Cells(0).Value)
+        f.fgTable.Rows(4).Cells(2).Value = "oven wall"
+        f.Close()
+        Assert.Equal("oven wall", Hitem(1, 4).descr)
+        Hitem(1, 4).descr = ""
+        S8_ActFile_Read(1, ActFile(1))
+        Assert.Equal("oven wall", Hitem(1, 4).descr.Trim)
+    End Sub
+
 End Class
