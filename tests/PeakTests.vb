@@ -25,6 +25,7 @@ Public Class PeakTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         CommClose_CAN()
+        Array.Clear(FunAll, FunAll.Length \ 2, FunAll.Length \ 2)   ' the live image (fx 1) read from the stand-in
         S8_USER.InterfaceNo = cSimulated
         S8_USER.commState = cSimulated
     End Sub
@@ -64,6 +65,45 @@ Public Class PeakTests
             Assert.True(Peak_ChangeID(newID, Peak_Search(0)))
             Assert.Equal(newID, CAN_search(Peak_Search(0)).uniqueID)
         Finally
+            Peak_ChangeID(devno, Peak_Search(0))
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SettingsFindTheDriverListTheAdapterAndChangeItsID()
+        SimulationTests.StartState()
+        datStatus = 100 : datPlant = "P" : datSite = "S" : datName = "N" : datEmail = "a@b.example"
+        S8_USER.InterfaceNo = cPeak : Device_ID = devno
+        Dim newID = If(devno = 7, 8, 7)
+        Dim f As New S8_SETT()
+        f.Show()
+        Application.DoEvents()
+        f.cmdTorrirel.PerformClick()
+        f.opt_Torrirel3.Checked = True
+        f.cmdDriver.PerformClick()
+        Assert.Contains("installed", f.lbPeak.Text)
+        f.cmdCAN.PerformClick()
+        Assert.Equal("  Device  " & devno, f.cboDevice.Items(0))
+
+        ' "change ID" asks for the new number in ALL_INP, answered here from a timer
+        Dim tmr As New Timer With {.Interval = 200}
+        AddHandler tmr.Tick, Sub()
+                                 For Each frm As Form In Application.OpenForms
+                                     If TypeOf frm Is ALL_INP AndAlso frm.Visible Then
+                                         CType(frm, ALL_INP).txtInput.Text = CStr(newID)
+                                         CType(frm, ALL_INP).cmdOK.PerformClick()
+                                         Exit For
+                                     End If
+                                 Next
+                             End Sub
+        Try
+            tmr.Start()
+            f.cmdID.PerformClick()
+            Assert.Equal("  Device  " & newID, f.cboDevice.Items(0))
+            Assert.Equal(newID, Device_ID)
+        Finally
+            tmr.Stop()
+            f.Close()
             Peak_ChangeID(devno, Peak_Search(0))
         End Try
     End Sub
