@@ -257,7 +257,7 @@ Module S6_FILE
                     msg = "Not a Torrirel-file:  " + myPathFile
                     MsgBox(msg, MsgBoxStyle.Information)
                     ' A failed check skips the sample loop, but the code after the With still
-                    ' fills Hinfo, Hmach and Hitem, with last_rec at -1 and the function returning
+                    ' fills Hinfo, Hmach and Hitem, with last_rec at 0 and the function returning
                     ' False.
                     FailNo = 1
                 End If
@@ -295,9 +295,9 @@ Module S6_FILE
                     ' Each record holds one 16-bit value per channel whose InpDef is above zero,
                     ' in channel order. addr advances 2 bytes only for those, so with 4 active
                     ' channels a record is 8 bytes.
-                    While (addr < flng)
+                    While (addr < flng) And (frecno + 1 < Max_CRec)
                         Dim tx As Integer = 0
-                        Dim nx As Integer = frecno
+                        Dim nx As Integer = frecno + 1
                         ' A trailing partial record makes ReadInt16 throw at end of stream; the
                         ' Catch reports it and the function returns False without filling Hmach.
                         Ifs.Position = addr
@@ -345,8 +345,8 @@ Module S6_FILE
                 .RecMode = 1      '(0=recorder, 1=logger)
                 .loop_no = 0
                 .sampling = Interval
-                ' Index of the last record read; -1 when none was read.
-                .last_rec = frecno - 1
+                ' Records run from 1, so this is the index of the last record read; 0 when none was read.
+                .last_rec = frecno
                 .init_date = tini
                 .last_date = tcrec
                 .next_date = tcrec

@@ -26,8 +26,8 @@ Public Class S8_CLIP
     Private Sub S8_CLIP_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         On Error Resume Next
         prev_psw = psw
-        ' psw keeps 200 while the dialog is open. The previous value is restored in FormClosed.
-        psw = 200
+        ' psw keeps 120 while the dialog is open. The previous value is restored in FormClosed.
+        psw = 120
         Ano = work_Ano
         FormLoaded = False
         ' Places the dialog 16 px above the bottom edge and 10 px inside the right edge of

@@ -376,13 +376,13 @@ Public Class S8_COPY
                             file_path = source_path & file_name
 
                             If File.Exists(file_path) Then
-                                'check if source file is the active file
+                                'check if dest file is the active file
                                 '------------------------------------------------------------------------------------
                                 For i As Integer = 0 To 4
-                                    ' The full source path is compared with each of the five
+                                    ' The full destination path is compared with each of the five
                                     ' ActFile entries, and the destination folder with ActPath.
                                     ' Both must match for the copy to be refused.
-                                    If file_path = ActFile(i) And dest_path = ActPath Then
+                                    If dest_path & file_name = ActFile(i) And dest_path = ActPath Then
 
                                         All_MsgBox("I cannot overwrite the active file:" & vbCrLf & vbCrLf & file_path, _
                                                    MsgBoxStyle.Information, "Copy")

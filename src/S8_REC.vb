@@ -133,7 +133,7 @@ Friend Class S8_REC
             file_path = S8_SUBS.Get_Path(file_long)
 
             '       only in same path
-            If file_path = S8_USER.ActPath Then
+            If file_path = S8_SUBS.Get_Path(S8_USER.ActPath) Then
                 '       check filename for invalid entries
                 If S8_SUBS.IsValidFileNameOrPath(file_long) Then
                     '       write to user-file

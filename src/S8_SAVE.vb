@@ -264,9 +264,9 @@ Public Class S8_SAVE
             tmpFilename = System.IO.Path.GetFileNameWithoutExtension(tmpFilename) & "." & S8_GBL.sSave.DefaultExt
 
             For i = 1 To 4
-                ' Contains plus equal length means an exact, case-sensitive match. The folder is
-                ' not compared, so the same name is blocked in either folder.
-                If (S8_USER.ActFile(i).Contains(tmpFilename)) And (S8_USER.ActFile(i).Length = tmpFilename.Length) Then
+                ' Contains plus equal length with the full target path means an exact,
+                ' case-sensitive match of the file in the chosen folder.
+                If (S8_USER.ActFile(i).Contains(tmpFilename)) And (S8_USER.ActFile(i).Length = (If(DefaultSelected, tmpDefPath, tmpUsrPath) & tmpFilename).Length) Then
                     If S8_FILE.Hmach(i).last_rec > 1 Then
                         errmsg = "It is not allowed to overwrite an active file!"
                         Exit For
