@@ -264,9 +264,9 @@ Public Class S8_SAVE
             tmpFilename = System.IO.Path.GetFileNameWithoutExtension(tmpFilename) & "." & S8_GBL.sSave.DefaultExt
 
             For i = 1 To 4
-                ' Contains plus equal length with the full target path means an exact,
-                ' case-sensitive match of the file in the chosen folder.
-                If (S8_USER.ActFile(i).Contains(tmpFilename)) And (S8_USER.ActFile(i).Length = (If(DefaultSelected, tmpDefPath, tmpUsrPath) & tmpFilename).Length) Then
+                ' The full target path is compared, an exact, case-sensitive match of the file
+                ' in the chosen folder.
+                If S8_USER.ActFile(i) = If(DefaultSelected, tmpDefPath, tmpUsrPath) & tmpFilename Then
                     If S8_FILE.Hmach(i).last_rec > 1 Then
                         errmsg = "It is not allowed to overwrite an active file!"
                         Exit For
