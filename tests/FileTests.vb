@@ -148,13 +148,13 @@ Public Class FileTests
     Public Sub S6ReadStopsAtMaxCRecAndRefusesABadHeader()
         Dim dir = FileEnv.Reset()
         FileEnv.WriteS6(dir & "S6LONG.001", Max_CRec + 50)
-        Assert.True(S6_FILE.S6_Read(dir & "S6LONG.001"))
-        Assert.Equal(Max_CRec - 1, Hmach(0).last_rec)
-
         FileEnv.WriteS6(dir & "S6BAD.001", 3, sampling:=0)
         Using a As New FileEnv.Answer()
+            Assert.True(S6_FILE.S6_Read(dir & "S6LONG.001"))
+            Assert.Equal(0, a.Count)
+            Assert.Equal(Max_CRec - 1, Hmach(0).last_rec)
             Assert.False(S6_FILE.S6_Read(dir & "S6BAD.001"))
-            Assert.Equal(1, a.Count)
+            Assert.Equal(1, a.Count)                    ' "Not a Torrirel-file"
         End Using
     End Sub
 
