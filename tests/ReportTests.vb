@@ -23,6 +23,8 @@ Public Class ReportTests
             For j = 0 To Max_CRec : CRec(i, j).Initialize() : Next
         Next
         USER_Read(0)
+        ' Other tests leave values in the parameter image; the sheet reads it.
+        Array.Clear(FunAll, 0, FunAll.Length)
         ActFile(1) = S8_Filename_Create(1, ActPath)
         S8_Header_New(1, True)
         S8_ActFile_Write(1, ActFile(1), True)

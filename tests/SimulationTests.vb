@@ -22,6 +22,9 @@ Public Class SimulationTests
         For i = 0 To 4 : ActFile(i) = "" : Next
         User_Filename = "User.dat"
         viewer = False
+        ' Other tests leave channels and values behind; units share the apparatus image.
+        Array.Clear(Hitem, 0, Hitem.Length)
+        Array.Clear(FunAll, 0, FunAll.Length)
         ' Units B to D work on controllers 2 to 4, as a default installation sets them.
         For i = 1 To 4 : Hmach(i).myCtrl = i - 1 : Next
         commState = cSimulated
