@@ -524,27 +524,28 @@ Module I_SIMU
         Dim gItem As Integer
         Dim ii As Integer
         Dim vpic As Integer
+        Dim mi As Integer
 
         On Error Resume Next
 
         ' The value is read back from the local image that the simulated SendFan writes into.
-        lret = GetFunInt(1, gInet + 8 * gModul, gVPii)
-        clongret = lret And 255
-        iret = (lret << 16) >> 16
-        sngret = GetFun(1, gInet + 8 * gModul, gVPii)
+        mi = gInet + 8 * gModul
 
         ' gVxPx picks the width: 1 or 4 is one byte, 2 or 5 two bytes, 3 or 6 four bytes, and 7 or
         ' 8 a Single. Multi-byte values are written from CAN_rx(5) onward, most significant first.
         ' Any other gVxPx leaves CAN_rx untouched.
         Select Case gVxPx
             Case 1, 4
+                clongret = GetFunInt(1, mi, gVPii) And 255
                 CAN_rx(5) = clongret
             Case 2, 5
+                iret = (GetFunInt(1, mi, gVPii) << 16) >> 16
                 SINTX = System.BitConverter.GetBytes(iret)
                 CAN_rx(5) = SINTX(1)
                 CAN_rx(6) = SINTX(0)
 
             Case 3, 6
+                lret = GetFunInt(1, mi, gVPii)
                 SINTX = System.BitConverter.GetBytes(lret)
                 CAN_rx(5) = SINTX(3)
                 CAN_rx(6) = SINTX(2)
@@ -552,6 +553,7 @@ Module I_SIMU
                 CAN_rx(8) = SINTX(0)
 
             Case 7, 8
+                sngret = GetFun(1, mi, gVPii)
                 SINTX = System.BitConverter.GetBytes(sngret)
                 CAN_rx(5) = SINTX(3)
                 CAN_rx(6) = SINTX(2)
