@@ -127,8 +127,12 @@ Module S8_PRINT
 
         mypage_height = e.PageBounds.Height
         mypage_width = e.PageBounds.Width
-        HorizClipOffset = (mypage_width - e.Graphics.VisibleClipBounds.Width) / 2
-        VertClipOffset = (mypage_height - e.Graphics.VisibleClipBounds.Height) / 2
+        ' Mono's print Graphics has an empty VisibleClipBounds and its origin at the page corner,
+        ' so there is no unprintable strip to take off.
+        If Not e.Graphics.VisibleClipBounds.IsEmpty Then
+            HorizClipOffset = (mypage_width - e.Graphics.VisibleClipBounds.Width) / 2
+            VertClipOffset = (mypage_height - e.Graphics.VisibleClipBounds.Height) / 2
+        End If
 
         ' PageBounds is in hundredths of an inch, and the layout maps a 210 x 296 mm portrait
         ' sheet onto it. For example, a page 827 wide gives prWidth = 170 * 827 / 210 ≈ 669.5 and

@@ -165,7 +165,7 @@ Partial Friend Class S8_REP
     Protected Overrides Sub OnKeyDown(ByVal kea As System.Windows.Forms.KeyEventArgs)
         Select Case kea.KeyCode
             ' KeyPreview lets the form see Escape before the focused control.
-            Case Keys.Escape : Me.Dispose()
+            Case Keys.Escape : Me.Close() : Me.Dispose()
         End Select
     End Sub
 
@@ -356,13 +356,13 @@ Partial Friend Class S8_REP
             ' If the mask cannot be read or converted, the whole window is closed.
             If Report_Read() = False Then
                 Report_Show = False
-                Me.Dispose()
+                Me.Close() : Me.Dispose()
                 Exit Function
             End If
 
             If Report_Convert() = False Then
                 Report_Show = False
-                Me.Dispose()
+                Me.Close() : Me.Dispose()
                 Exit Function
             End If
 
@@ -1425,7 +1425,8 @@ out:
     End Sub
 
     Private Sub cmdExit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdExit.Click
-        Me.Dispose()
+        ' Close ends the modal loop first; under Mono, Dispose alone leaves the owner windows disabled.
+        Me.Close() : Me.Dispose()
     End Sub
 
 End Class

@@ -106,6 +106,25 @@ Public Class ReportTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub ExitFromTheReportLeavesTheWindowBehindUsable()
+        NewUnitA()
+        Dim work As New Form
+        work.Show()
+        Dim t As New Timer With {.Interval = 1000}
+        AddHandler t.Tick, Sub()
+                               t.Stop()
+                               TELBENO.My.MyProject.Forms.S8_REP.cmdExit.PerformClick()
+                           End Sub
+        Try
+            t.Start()
+            Menu_Branch(180)
+            Assert.True(work.Enabled)
+        Finally
+            work.Dispose()
+        End Try
+    End Sub
+
     <Theory>
     <InlineData("@:definitions", "@:nothing", "missing section")>
     <InlineData("torrirel", "other", "isn't a mask")>
@@ -307,7 +326,7 @@ Public Class ReportTests
         Try
             Dim printed = PrintedPdf(Sub() info.cmdPrint.PerformClick())
             Assert.Matches("Pages: +1\n", Pdf("pdfinfo", printed))
-            Assert.Contains("Signature", Pdf("pdftotext", printed))
+            Assert.Contains("Calibration Certificate", Pdf("pdftotext", printed))
         Finally
             info.Close()
         End Try
