@@ -158,6 +158,8 @@ Public Class ALL_UPD
         Dim fn As String
 
         Set_Folder()
+        ' The folder's files may have changed since the list was made.
+        Refresh_fgUpd()
 
         For i = 1 To last_myFile
 

@@ -938,7 +938,7 @@ out:
                     Clipboard.SetDataObject(S8_GRSUB.RepBmp)
                 End With
 
-                .SelectionStart = pt
+                .Select(pt, 0)
                 If Clipboard.ContainsImage Then
                     .Paste()
                 Else
@@ -969,7 +969,7 @@ out:
                     Clipboard.SetDataObject(S8_GRSUB.RepBmp)
                 End With
 
-                .SelectionStart = pt
+                .Select(pt, 0)
                 If System.Windows.Forms.Clipboard.ContainsImage Then
                     .Paste()
                 Else

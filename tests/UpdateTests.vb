@@ -28,11 +28,12 @@ Public Class UpdateTests
         Dim prog = Setup_Folders(upd)
         File.WriteAllText(prog & "S8_English.rtf", "{\rtf1 old}")
         File.WriteAllText(upd & "S8_English.rtf", "{\rtf1 new}")
-        File.WriteAllText(upd & "TELBENO.exe", "new program")
         Dim f As New ALL_UPD
         Try
             f.Show()
-            Assert.Equal("TELBENO.exe,S8_English.rtf", Found_Files(f))
+            Assert.Equal("S8_English.rtf", Found_Files(f))
+            ' Put into the folder while the dialog is open.
+            File.WriteAllText(upd & "TELBENO.exe", "new program")
 
             f.cmdUpdate.PerformClick()
 
