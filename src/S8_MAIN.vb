@@ -160,9 +160,15 @@ Friend Class S8_MAIN
                 End If
             Next An
         Else
-            ' The viewer uses only slot 0.
-            ActFile(0) = viewer_file
-            S8_ActFile_Read(0, viewer_file)
+            ' The viewer uses only slot 0. An S6 file is converted as cmdOpen does.
+            If Check_TORRIREL_file(viewer_file) = 1 Then
+                ActFile(0) = Get_Path(viewer_file) & Get_FileName(viewer_file).Replace(".", "_") & ".SIP"
+                Inst(0).valid = S6_FILE.S6_Read(viewer_file)
+                If Inst(0).valid Then S8_ActFile_Write(0, ActFile(0), True)
+            Else
+                ActFile(0) = viewer_file
+                S8_ActFile_Read(0, viewer_file)
+            End If
         End If
 
         ' Any other HelpLang keeps the English tooltips set in the designer.

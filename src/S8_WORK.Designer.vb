@@ -367,7 +367,7 @@ Partial Class S8_WORK
         Me.fgTable.RowHeadersVisible = False
         Me.fgTable.RowHeadersWidthSizeMode = System.Windows.Forms.DataGridViewRowHeadersWidthSizeMode.DisableResizing
         Me.fgTable.RowTemplate.Height = 20
-        Me.fgTable.RowTemplate.ReadOnly = True
+        Me.fgTable.RowTemplate.ReadOnly = False
         Me.fgTable.ScrollBars = System.Windows.Forms.ScrollBars.None
         Me.fgTable.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.CellSelect
         Me.fgTable.ShowCellErrors = False

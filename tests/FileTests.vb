@@ -328,16 +328,21 @@ Public Class FileTests
     Public Sub ViewerModeOpensAFileGivenAsArgument()
         Dim dir = TestEnv.CopyProgram()
         FileEnv.WalkWizard(dir)
-        Dim sip = FileEnv.Reset() & "VIEW.SIP"
-        FileEnv.NewUnit(1, sip)
-        Using p = FileEnv.Start(dir, sip)
-            Try
-                Assert.True(FileEnv.WaitFor(Function() TestEnv.WindowExists("Torrirel - viewer")))
-                Assert.False(p.HasExited)
-            Finally
-                p.Kill()
-            End Try
-        End Using
+        Dim data = FileEnv.Reset()
+        FileEnv.NewUnit(1, data & "VIEW.SIP")
+        FileEnv.WriteS6(data & "S6VIEW.001", 3)
+        For Each arg In {data & "VIEW.SIP", data & "S6VIEW.001"}
+            Using p = FileEnv.Start(dir, arg)
+                Try
+                    Assert.True(FileEnv.WaitFor(Function() TestEnv.WindowExists("Torrirel - viewer")), arg)
+                    Assert.False(p.HasExited)
+                Finally
+                    p.Kill()
+                End Try
+            End Using
+        Next
+        ' The S6 file is converted next to it, as Open does.
+        Assert.True(File.Exists(data & "S6VIEW_001.SIP"))
     End Sub
 
 End Class

@@ -176,6 +176,10 @@ Public Class PeakTests
         Assert.True(SendFunTask(16, &H43AC, 35.0F))
         Cx_Wiso(0) = 0
         Assert.True(Poll(Function() Cx_Wiso(0) = 35.0F, 5))
+        ' The controller's state comes back in the status byte of its setpoint frame.
+        Assert.True(SendFunTask(16, FUN_C1_stat, 2S))
+        Cx_stat(0) = 0
+        Assert.True(Poll(Function() Cx_stat(0) = 2, 5))
     End Sub
 
 End Class

@@ -154,13 +154,22 @@ Public Class SimulationTests
         Assert.True(auto_login)
     End Sub
 
+    ''' <summary>Types a text into a grid cell as the user does: the cell must take the edit.</summary>
+    Private Shared Sub TypeInto(g As System.Windows.Forms.DataGridView, r As Integer, c As Integer, text As String)
+        g.CurrentCell = g.Rows(r).Cells(c)
+        g.BeginEdit(True)
+        Assert.True(g.IsCurrentCellInEditMode)
+        g.EditingControl.Text = text
+        g.EndEdit()
+    End Sub
+
     <Fact>
     Public Sub InstallationCreatesSipFilesAndRequiresOneCAndOneR()
         Dim dir = StartState()
         Dim f As New S8_INST()
         f.Show()
         System.Windows.Forms.Application.DoEvents()
-        f.fgInst.Rows(0).Cells(1).Value = "Oven" : f.fgInst.Rows(0).Cells(2).Value = "OV"
+        TypeInto(f.fgInst, 0, 1, "Oven") : TypeInto(f.fgInst, 0, 2, "OV")
         tmpInst(1).itype(0) = iCtrl : tmpInst(1).itype(4) = iTemp
         Using answer As New BoxAnswerer()
             ' Without an R the row is refused with a second box, and nothing is written.
@@ -255,7 +264,7 @@ Public Class SimulationTests
         Assert.Equal("controller", f.fgTable.Rows(0).Cells(2).Value)
         Assert.Contains("33.3", CStr(f.fgTable.Rows(0).Cells(1).Value))
         Assert.Equal("R6", f.fgTable.Rows(5).Cells(0).Value)
-        f.fgTable.Rows(4).Cells(2).Value = "oven wall"
+        TypeInto(f.fgTable, 4, 2, "oven wall")
         f.Close()
         Assert.Equal("oven wall", Hitem(1, 4).descr)
         Hitem(1, 4).descr = ""

@@ -124,6 +124,7 @@ static void preset(void) {
 static void stat_frame(uint32_t id, int f) {
     uint8_t d[8] = {(uint8_t)((f & 0x7000) >> 11), 0, (uint8_t)(f >> 8), (uint8_t)f};
     int n = width(f);
+    if (f >= 0x43B1 && f <= 0x43B4) d[1] = fun[0x138E + f - 0x43B1][0];  /* controller setpoints carry its state (FUN_C1_stat + n) */
     memcpy(d + 4, fun[f], n);
     push(id, 4 + n, d);
 }
