@@ -70,7 +70,7 @@ Friend Module FileEnv
         Dim h(99) As Short
         h(0) = 1 : h(1) = 2 : h(2) = 1 : h(3) = 2    ' SipNo, NoCurves, Ctrl_at, Ref_at
         h(4) = 1 : h(5) = 2                          ' InpDef of channels 1 and 2
-        h(22) = sampling : h(47) = 2 : h(48) = 3 : h(90) = 1   ' Sampling, Inp_Color, SipType
+        h(22) = sampling : h(32) = 2 : h(33) = 3 : h(90) = 1   ' Sampling, Inp_Color, SipType
         Using w As New BinaryWriter(IO.File.Create(file))
             For Each v In h : w.Write(v) : Next
             For Each s In {"ABC:Product6", "ctrl", "ref"}.Concat(Enumerable.Repeat("", 33))
