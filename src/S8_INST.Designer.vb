@@ -207,7 +207,7 @@ Partial Class S8_INST
         Me.fgInst.RowHeadersVisible = False
         Me.fgInst.RowHeadersWidthSizeMode = System.Windows.Forms.DataGridViewRowHeadersWidthSizeMode.DisableResizing
         Me.fgInst.RowTemplate.Height = 20
-        Me.fgInst.RowTemplate.ReadOnly = False
+        Me.fgInst.RowTemplate.ReadOnly = True
         Me.fgInst.ScrollBars = System.Windows.Forms.ScrollBars.None
         Me.fgInst.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.CellSelect
         Me.fgInst.ShowCellErrors = False

@@ -163,6 +163,8 @@ Public Class S8_INST
 
          ' define row height
          For iline = 0 To 3
+            ' Mono keeps every cell of a read-only row read-only; the cells below set their own.
+            .Rows(iline).ReadOnly = False
             .Rows(iline).Height = h_cf
             ' define color row_header
             .Rows(iline).Cells(0).Style.BackColor = Color.FromArgb(220, 236, 250)
