@@ -132,13 +132,15 @@ Public Class ALL_UPD
 #Region "Folder / Update"
 
     ''' <summary>
-    ''' Takes the folder typed in txtFolder as intranet, saves it to Update.dat and lists again.
+    ''' Takes the folder typed in txtFolder as intranet, saves it to Update.dat when it changed, and
+    ''' lists again, since the folder's files may have changed since the list was made.
     ''' </summary>
     Private Sub Set_Folder()
         Dim tx As String = CreatePath(txtFolder.Text)
-        If tx = intranet Then Exit Sub
-        intranet = tx
-        Update_Write_File()
+        If tx <> intranet Then
+            intranet = tx
+            Update_Write_File()
+        End If
         Refresh_fgUpd()
     End Sub
 
@@ -158,8 +160,6 @@ Public Class ALL_UPD
         Dim fn As String
 
         Set_Folder()
-        ' The folder's files may have changed since the list was made.
-        Refresh_fgUpd()
 
         For i = 1 To last_myFile
 

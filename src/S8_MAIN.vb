@@ -162,9 +162,7 @@ Friend Class S8_MAIN
         Else
             ' The viewer uses only slot 0. An S6 file is converted as cmdOpen does.
             If Check_TORRIREL_file(viewer_file) = 1 Then
-                ActFile(0) = Get_Path(viewer_file) & Get_FileName(viewer_file).Replace(".", "_") & ".SIP"
-                Inst(0).valid = S6_FILE.S6_Read(viewer_file)
-                If Inst(0).valid Then S8_ActFile_Write(0, ActFile(0), True)
+                Open_S6(viewer_file)
             Else
                 ActFile(0) = viewer_file
                 S8_ActFile_Read(0, viewer_file)
@@ -958,6 +956,18 @@ Friend Class S8_MAIN
     '#                                                                             #
     '###############################################################################
 
+    ''' <summary>
+    ''' Converts an S6 file into slot 0. Every dot in the name becomes an underscore, e.g. "a.b"
+    ''' gives "a_b.SIP" in the same folder.
+    ''' </summary>
+    Private Sub Open_S6(ByVal oldFile As String)
+        ActFile(0) = Get_Path(oldFile) & Get_FileName(oldFile).Replace(".", "_") & ".SIP"
+        Inst(0).valid = S6_FILE.S6_Read(oldFile)
+        If Inst(0).valid Then
+            S8_ActFile_Write(0, ActFile(0), True) ' Save conversion without extension change SIP --> SI8
+        End If
+    End Sub
+
     Private Sub cmdOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOpen.Click
         If Not FormLoaded Then Exit Sub
         On Error Resume Next
@@ -1016,21 +1026,13 @@ Friend Class S8_MAIN
         If sOpen.ok Then
 
             oldFile = sOpen.FileName
-            oldName = Get_FileName(oldFile)
-            oldPath = Get_Path(oldFile)
             ' Set to 0 so the work form opened below shows this file.
             work_Ano = 0
 
             ' For a check value other than 1 or 2 neither branch runs, and Inst(0).valid and
             ' ActFile(0) keep their previous values.
             If sOpen.check = 1 Then ' special
-                ' Every dot in the name becomes an underscore, e.g. "a.b" gives "a_b.SIP" in the
-                ' same folder.
-                ActFile(0) = oldPath & oldName.Replace(".", "_") & ".SIP"
-                Inst(0).valid = S6_FILE.S6_Read(oldFile)
-                If Inst(0).valid Then
-                    S8_ActFile_Write(0, ActFile(0), True) ' Save conversion without extension change SIP --> SI8
-                End If
+                Open_S6(oldFile)
 
             ElseIf sOpen.check = 2 Then ' standard
                 ActFile(0) = oldFile
