@@ -36,23 +36,30 @@ Public Class ReportTests
     ''' </summary>
     Private Shared Function ClosingBoxes(doStep As Action) As String
         Dim msg = ""
+        WhileDialogs(doStep, Function(f) f.GetType().Name.Contains("MessageBox"),
+                     Sub(f)
+                         For Each fi In f.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                             If fi.FieldType Is GetType(String) AndAlso CStr(fi.GetValue(f)) <> f.Text Then msg &= CStr(fi.GetValue(f))
+                         Next
+                         f.Close()
+                     End Sub)
+        Return msg
+    End Function
+
+    ''' <summary>
+    ''' Runs a step while, every 300 ms, the first open form that matches is handed to act: the
+    ''' step's modal dialogs come up inside it.
+    ''' </summary>
+    Private Shared Sub WhileDialogs(doStep As Action, match As Func(Of Form, Boolean), act As Action(Of Form))
         Dim t As New Timer With {.Interval = 300}
         AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms
-                                   If f.GetType().Name.Contains("MessageBox") Then
-                                       For Each fi In f.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                                           If fi.FieldType Is GetType(String) AndAlso CStr(fi.GetValue(f)) <> f.Text Then msg &= CStr(fi.GetValue(f))
-                                       Next
-                                       f.Close()
-                                       Exit For
-                                   End If
-                               Next
+                               Dim f = Application.OpenForms.Cast(Of Form).FirstOrDefault(match)
+                               If f IsNot Nothing Then act(f)
                            End Sub
         t.Start()
         doStep()
         t.Stop()
-        Return msg
-    End Function
+    End Sub
 
     ''' <summary>
     ''' Shows the report and raises Activated, where S8_REP builds it (on the desktop the window
@@ -211,16 +218,13 @@ Public Class ReportTests
         Try
             Dim t2 = Function() info.fgInfo.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value).Trim = "T2").Cells(2).Value
             Assert.Equal("not defined", t2())
-            Dim t As New Timer With {.Interval = 300}
-            AddHandler t.Tick, Sub()
-                                   Dim fopen = Application.OpenForms.OfType(Of S8_FOPEN).FirstOrDefault()
-                                   If fopen Is Nothing OrElse fopen.fgFiles.RowCount = 0 Then Exit Sub
-                                   fopen.fgFiles.CurrentCell = fopen.fgFiles.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value).Trim = "P014_112.par").Cells(0)
-                                   fopen.cmdOpen.PerformClick()
-                               End Sub
-            t.Start()
-            info.cmdOpen.PerformClick()
-            t.Stop()
+            WhileDialogs(Sub() info.cmdOpen.PerformClick(),
+                         Function(f) TypeOf f Is S8_FOPEN AndAlso CType(f, S8_FOPEN).fgFiles.RowCount > 0,
+                         Sub(f)
+                             Dim fopen = CType(f, S8_FOPEN)
+                             fopen.fgFiles.CurrentCell = fopen.fgFiles.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value).Trim = "P014_112.par").Cells(0)
+                             fopen.cmdOpen.PerformClick()
+                         End Sub)
             Assert.Equal("P014_112.par", info.lb_filename.Text)
             Assert.Equal("yes", t2())
         Finally
@@ -289,18 +293,8 @@ Public Class ReportTests
         Dim pdfDir = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
         Directory.CreateDirectory(pdfDir)
         Dim before = Directory.GetFiles(pdfDir)
-        Dim t As New Timer With {.Interval = 300}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms
-                                   If f.AcceptButton IsNot Nothing AndAlso f.GetType().Assembly Is GetType(Form).Assembly Then
-                                       CType(f.AcceptButton, Button).PerformClick()
-                                       Exit For
-                                   End If
-                               Next
-                           End Sub
-        t.Start()
-        doStep()
-        t.Stop()
+        WhileDialogs(doStep, Function(f) f.AcceptButton IsNot Nothing AndAlso f.GetType().Assembly Is GetType(Form).Assembly,
+                     Sub(f) CType(f.AcceptButton, Button).PerformClick())
         For i = 1 To 60
             Dim made = Directory.GetFiles(pdfDir).Except(before).ToArray()
             If made.Length > 0 Then Threading.Thread.Sleep(500) : Return made(0)
