@@ -486,7 +486,9 @@ Public Class S8_FLASH
 
                         Select Case (m_sLine.Chars(1))  'Format of transfer command depends on data address which is specified in the SREC line
                             Case "1"c  'Data bytes to be written to a 16-bit address
-                                I_CAN.Flash_tx(2) = CByte("&H" & m_sLine.Chars(4) & m_sLine.Chars(5))            	'[2] Adresse High  	A12-A15
+                                I_CAN.Flash_tx(2) = CByte("&H" & m_sLine.Chars(4) & m_sLine.Chars(5))            	'[2] Adresse High  	A8-A15
+                                I_CAN.Flash_tx(3) = CByte("&H" & m_sLine.Chars(6) & m_sLine.Chars(7))            	'[3] Adresse Low   	A0-A7
+                                I_CAN.Flash_tx(4) = CByte("&H" & m_sLine.Chars(byteCount * 2 + 2) & m_sLine.Chars(byteCount * 2 + 3))   '[4] Checksum
                                 I_CAN.Flash_tx(0) = CByte(SREC_LINE_HEAD_DLC_4)
                                 I_CAN.Flash_tx(1) = CByte(byteCount - 3)                                     	'DLC
                                 m_iCurrLineBytesRemaining = byteCount - 3
@@ -497,9 +499,10 @@ Public Class S8_FLASH
                                 m_iDataOffset = 4
                                 m_sStatus = ""
                             Case "2"c  'Data bytes to be written to a 24-bit address
-                                I_CAN.Flash_tx(2) = CByte("&H" & m_sLine.Chars(4) & m_sLine.Chars(5))
-                                I_CAN.Flash_tx(3) = CByte("&H" & m_sLine.Chars(6) & m_sLine.Chars(7))       	'[3] Adresse High  	A12-A15
-                                I_CAN.Flash_tx(4) = CByte("&H" & m_sLine.Chars(8) & m_sLine.Chars(9))       	'[4] Adresse MSB   	A4-A11
+                                I_CAN.Flash_tx(2) = CByte("&H" & m_sLine.Chars(4) & m_sLine.Chars(5))       	'[2] Adresse High  	A16-A23
+                                I_CAN.Flash_tx(3) = CByte("&H" & m_sLine.Chars(6) & m_sLine.Chars(7))       	'[3] Adresse MSB   	A8-A15
+                                I_CAN.Flash_tx(4) = CByte("&H" & m_sLine.Chars(8) & m_sLine.Chars(9))       	'[4] Adresse LSB   	A0-A7
+                                I_CAN.Flash_tx(5) = CByte("&H" & m_sLine.Chars(byteCount * 2 + 2) & m_sLine.Chars(byteCount * 2 + 3))   '[5] Checksum
                                 I_CAN.Flash_tx(0) = CByte(SREC_LINE_HEAD_DLC_5)
                                 I_CAN.Flash_tx(1) = CByte(byteCount - 4)                                     	'DLC
                                 m_iCurrLineBytesRemaining = byteCount - 4

@@ -162,21 +162,38 @@ Public Class ModuleServiceTests
 
     <Fact>
     Public Sub FlashSendsAMotFileFrameByFrame()
-        Dim fn = Path.Combine(TestEnv.NewDir(), "C_SIP.mot")
-        File.WriteAllLines(fn, {"S00600004844521B", "S3150001000000112233445566778899AABBCCDDEEFFF1", "S70500010000F9"})
-        Dim f As New S8_FLASH()
-        f.Show()
-        f.MOTfile_Read(fn)
-        f.cmdFlash.Visible = True
-        f.cmdFlash.PerformClick()
-        Dim until = Now.AddSeconds(10)
-        Do While Not f.lbLoaded.Visible And Now < until
-            Application.DoEvents()
-            Threading.Thread.Sleep(10)
-        Loop
-        Assert.True(f.lbLoaded.Visible)
-        Assert.Equal("3", f.fg.Rows(0).Cells(2).Value)
-        f.Close()
+        ' S3, S1 and S2 lines, checksums right: the loader checks each line against its head
+        Dim good = {"S00600004844521B", "S3150001000000112233445566778899AABBCCDDEEFFF1",
+                    "S113100000112233445566778899AABBCCDDEEFFE4", "S20C0120000102030405060708AE", "S9031000EC"}
+        Dim flash = Function(lines As String()) As S8_FLASH
+                        Dim fn = Path.Combine(TestEnv.NewDir(), "C_SIP.mot")
+                        File.WriteAllLines(fn, lines)
+                        Dim f As New S8_FLASH()
+                        f.Show()
+                        f.MOTfile_Read(fn)
+                        f.cmdOpen.Visible = False : f.cmdFlash.Visible = True   ' as cmdOpen_Click leaves them
+                        f.cmdFlash.PerformClick()
+                        Dim until = Now.AddSeconds(10)
+                        Do While Not f.lbLoaded.Visible And Not f.cmdOpen.Visible And Now < until
+                            Application.DoEvents()
+                            Threading.Thread.Sleep(10)
+                        Loop
+                        Return f
+                    End Function
+        Using ans As New Answering()
+            Dim f = flash(good)
+            Assert.True(f.lbLoaded.Visible)
+            Assert.Equal("5", f.fg.Rows(0).Cells(2).Value)
+            Assert.Equal(0, ans.Count)
+            f.Close()
+
+            good(2) = good(2).Substring(0, good(2).Length - 2) & "E5"   ' wrong checksum: "Flash error"
+            f = flash(good)
+            Assert.True(f.cmdOpen.Visible)
+            Assert.False(f.lbLoaded.Visible)
+            Assert.Equal(1, ans.Count)
+            f.Close()
+        End Using
     End Sub
 
     <Fact>

@@ -11,7 +11,8 @@
  *   writes (FUN codes 0/4/8/C, variable codes &H10..&H2C) store the value, reads (+&H40) return it;
  *   CAN_CMD+&H07 commands (600 setup, 616 restart, 815/816/817 outputs) then &H300F reads 0;
  *   SYNC (&H202) and STAT (&H402) frames broadcast its values, as CAN_Read_Processing counts them;
- *   the flash loader on FOCAN_Ctrl/FOCAN_Data (&H782/&H702) as S8_FLASH drives it.
+ *   the flash loader on FOCAN_Ctrl/FOCAN_Data (&H782/&H702) as S8_FLASH drives it, checking each
+ *   line's checksum against its head.
  * All values are held in memory, starting at 0; preset are only the module's type and revision and
  * the raw input readings (thermocouples shorted, 20 mA loops) that calibration samples.
  */
@@ -44,7 +45,8 @@ static int qhead, qcount;
 static uint8_t fun[0x8000][4];      /* FUN values, high byte first as on the bus */
 static uint8_t fan[8][0x10000][4];  /* variables Vc..Pf by type, same layout */
 static uint8_t outputs[1024];
-static int loader, line_left;
+static int loader, line_left, line_sum;
+static uint8_t line_ck;
 static long flashed;
 static double next_bcast;
 static int bcast_pos;
@@ -177,8 +179,12 @@ static void command(const TPCANMsg *m) {
     put_fun(0x300F, 0);  /* command done */
 }
 
+/* A line's checksum: the record's bytes (count, address, data) and its checksum add up to FF. */
+static uint8_t line_ok(void) { return line_left || ((line_sum + line_ck) & 0xFF) == 0xFF; }
+
 static void flash(const TPCANMsg *m, int ctrl) {
     uint8_t r;
+    int i;
     if (ctrl && m->LEN == 8 && m->DATA[0] == 0x11 && m->DATA[7] == 0x19) {
         loader = 1; flashed = 0; line_left = 0; r = 0x55;  /* unlocked, erased */
     } else if (!loader) {
@@ -187,9 +193,15 @@ static void flash(const TPCANMsg *m, int ctrl) {
         loader = 0;                                         /* reset: leave the loader */
         return;
     } else if (ctrl && m->LEN >= 4 && m->LEN <= 6) {
-        line_left = m->DATA[0]; r = 0xAA;                   /* line head */
+        /* line head: data count, address (2-4 bytes), checksum; the record's count byte is the
+           data count plus the address and checksum bytes */
+        line_left = m->DATA[0]; line_ck = m->DATA[m->LEN - 1]; line_sum = m->DATA[0] + m->LEN - 1;
+        for (i = 1; i < m->LEN - 1; i++) line_sum += m->DATA[i];
+        r = line_ok() ? 0xAA : 0x0F;
     } else if (!ctrl && m->LEN <= line_left) {
-        line_left -= m->LEN; flashed += m->LEN; r = 0x22;   /* data taken, more please */
+        line_left -= m->LEN; flashed += m->LEN;
+        for (i = 0; i < m->LEN; i++) line_sum += m->DATA[i];
+        r = line_ok() ? 0x22 : 0x0F;                        /* data taken, more please */
     } else {
         r = 0x0F;                                           /* flash error */
     }
