@@ -658,7 +658,7 @@ Public Class S8_FLASH
                                     MsgBox("Erase error", MsgBoxStyle.Information)
                                     flash_error = True
                                     success = False
-                                Case FLASH_ERROR
+                                Case S8_FLASH.FLASH_ERROR   ' the reply code, not the local flash_error (names are case-blind)
                                     MsgBox("Flash error", MsgBoxStyle.Information)
                                     flash_error = True
                                     success = False

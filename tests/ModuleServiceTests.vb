@@ -168,32 +168,29 @@ Public Class ModuleServiceTests
         Dim flash = Function(lines As String()) As S8_FLASH
                         Dim fn = Path.Combine(TestEnv.NewDir(), "C_SIP.mot")
                         File.WriteAllLines(fn, lines)
-                        Dim f As New S8_FLASH()
-                        f.Show()
-                        f.MOTfile_Read(fn)
-                        f.cmdOpen.Visible = False : f.cmdFlash.Visible = True   ' as cmdOpen_Click leaves them
-                        f.cmdFlash.PerformClick()
+                        Dim dlg As New S8_FLASH()
+                        dlg.Show()
+                        dlg.MOTfile_Read(fn)
+                        dlg.cmdOpen.Visible = False : dlg.cmdFlash.Visible = True   ' as cmdOpen_Click leaves them
+                        dlg.cmdFlash.PerformClick()
                         Dim until = Now.AddSeconds(10)
-                        Do While Not f.lbLoaded.Visible And Not f.cmdOpen.Visible And Now < until
+                        Do While Not dlg.lbLoaded.Visible And Not dlg.cmdOpen.Visible And Now < until
                             Application.DoEvents()
                             Threading.Thread.Sleep(10)
                         Loop
-                        Return f
+                        Return dlg
                     End Function
-        Using ans As New Answering()
-            Dim f = flash(good)
-            Assert.True(f.lbLoaded.Visible)
-            Assert.Equal("5", f.fg.Rows(0).Cells(2).Value)
-            Assert.Equal(0, ans.Count)
-            f.Close()
+        Dim f As S8_FLASH = Nothing
+        Assert.Equal("", ReportTests.ClosingBoxes(Sub() f = flash(good)))
+        Assert.True(f.lbLoaded.Visible)
+        Assert.Equal("5", f.fg.Rows(0).Cells(2).Value)
+        f.Close()
 
-            good(2) = good(2).Substring(0, good(2).Length - 2) & "E5"   ' wrong checksum: "Flash error"
-            f = flash(good)
-            Assert.True(f.cmdOpen.Visible)
-            Assert.False(f.lbLoaded.Visible)
-            Assert.Equal(1, ans.Count)
-            f.Close()
-        End Using
+        good(2) = good(2).Substring(0, good(2).Length - 2) & "E5"   ' wrong checksum
+        Assert.Contains("Flash error", ReportTests.ClosingBoxes(Sub() f = flash(good)))
+        Assert.True(f.cmdOpen.Visible)
+        Assert.False(f.lbLoaded.Visible)
+        f.Close()
     End Sub
 
     <Fact>

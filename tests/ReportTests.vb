@@ -34,7 +34,7 @@ Public Class ReportTests
     ''' <summary>
     ''' Runs a step while message boxes are closed as they come up; returns their text.
     ''' </summary>
-    Private Shared Function ClosingBoxes(doStep As Action) As String
+    Friend Shared Function ClosingBoxes(doStep As Action) As String
         Dim msg = ""
         WhileDialogs(doStep, Function(f) f.GetType().Name.Contains("MessageBox"),
                      Sub(f)
