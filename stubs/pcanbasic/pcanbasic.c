@@ -47,7 +47,6 @@ static uint8_t fan[8][0x10000][4];  /* variables Vc..Pf by type, same layout */
 static uint8_t outputs[1024];
 static int loader, line_left, line_sum;
 static uint8_t line_ck;
-static long flashed;
 static double next_bcast;
 static int bcast_pos;
 
@@ -186,7 +185,7 @@ static void flash(const TPCANMsg *m, int ctrl) {
     uint8_t r;
     int i;
     if (ctrl && m->LEN == 8 && m->DATA[0] == 0x11 && m->DATA[7] == 0x19) {
-        loader = 1; flashed = 0; line_left = 0; r = 0x55;  /* unlocked, erased */
+        loader = 1; line_left = 0; r = 0x55;               /* unlocked, erased */
     } else if (!loader) {
         return;
     } else if (ctrl && m->LEN == 1 && m->DATA[0] == 0x5C) {
@@ -199,9 +198,9 @@ static void flash(const TPCANMsg *m, int ctrl) {
         for (i = 1; i < m->LEN - 1; i++) line_sum += m->DATA[i];
         r = line_ok() ? 0xAA : 0x0F;
     } else if (!ctrl && m->LEN <= line_left) {
-        line_left -= m->LEN; flashed += m->LEN;
+        line_left -= m->LEN;
         for (i = 0; i < m->LEN; i++) line_sum += m->DATA[i];
-        r = line_ok() ? 0x22 : 0x0F;                        /* data taken, more please */
+        r = line_ok() ? 0x22 : 0x0F;     /* data taken, more please; a line that doesn't add up: flash error */
     } else {
         r = 0x0F;                                           /* flash error */
     }
