@@ -180,16 +180,18 @@ Public Class ModuleServiceTests
                         Loop
                         Return dlg
                     End Function
+        Dim bad = good.ToArray()
+        bad(2) = bad(2).Substring(0, bad(2).Length - 2) & "E5"   ' wrong checksum
         Dim f As S8_FLASH = Nothing
+        Assert.Contains("Flash error", ReportTests.ClosingBoxes(Sub() f = flash(bad)))
+        Assert.True(f.cmdOpen.Visible)
+        Assert.False(f.lbLoaded.Visible)
+        f.Close()
+
+        ' flashed again, the good file goes through and its reset takes the apparatus out of the loader
         Assert.Equal("", ReportTests.ClosingBoxes(Sub() f = flash(good)))
         Assert.True(f.lbLoaded.Visible)
         Assert.Equal("5", f.fg.Rows(0).Cells(2).Value)
-        f.Close()
-
-        good(2) = good(2).Substring(0, good(2).Length - 2) & "E5"   ' wrong checksum
-        Assert.Contains("Flash error", ReportTests.ClosingBoxes(Sub() f = flash(good)))
-        Assert.True(f.cmdOpen.Visible)
-        Assert.False(f.lbLoaded.Visible)
         f.Close()
     End Sub
 
