@@ -521,14 +521,14 @@ Friend Class C_SIP
 								gain = (calB - calA) / (BQ - AQ)
 								offset = gain * AQ - calA
 
-								' cali becomes 3 only after offset and gain are both accepted. A
-								' failed send repeats the whole case 2 on the next pass, including
-								' the recalculation.
+								' cali becomes 3 only after offset, gain, mode and command are all
+								' accepted. A failed send repeats the whole case 2 on the next pass,
+								' including the recalculation.
 								If SendFunTask(mi, 17254, offset) Then ' znTrefOffset:
 									If SendFunTask(mi, 17274, gain) Then ' znTrefGain:
-										cali = 3
-										If SendFunTask(mi, 4743, cali) Then ' znCalibMode:
+										If SendFunTask(mi, 4743, CByte(3)) Then ' znCalibMode:
 											If SendFunTask(mi, 4723, CUShort(2)) Then ' znCmd:
+												cali = 3
 												Cali_show(cali)
 												MsgBox("Tref calibrated !", MsgBoxStyle.Information, "")
 												Tstep = 10
