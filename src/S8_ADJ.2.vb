@@ -328,8 +328,7 @@ Partial Public Class S8_ADJ
 				' keeps adj_step at TK_final_text_ok, so the user can correct the entry and press
 				' OK again.
 				If final < minlim Or final > maxlim Then
-					Text = "range: " & minlim & " ..." & maxlim
-					MsgBox(Text, MsgBoxStyle.Information, "final value")
+					MsgBox("range: " & minlim & " ..." & maxlim, MsgBoxStyle.Information, "final value")
 				Else
 					adj_step = TK_final_store
 				End If
