@@ -416,7 +416,9 @@ Partial Public Class S8_ADJ
                 ' offset toward zero.
                 Ro = adj_offset(Idx) / adj_cnt(Idx)
                 myFun = 17255 + Idx         '<< Ro
-                If I_CAN.SendFunTask(16, myFun, CSng(Ro)) Then
+                If adj_cnt(Idx) = 0 Then
+                    adj_step += 1
+                ElseIf I_CAN.SendFunTask(16, myFun, CSng(Ro)) Then
                     myFun = 4744 + Idx          'cali[idx]
                     ' cali = 1 marks the offset as done, which is the condition row_sel checks
                     ' before gain calibration. Gain calibration later writes 3.
