@@ -230,6 +230,8 @@ ndt:
                 ' width of the temperature scale.
                 .picClip.Height = .picCurve_print.Height + .picTime_print.Height
                 .picClip.Width = .picScaleT_print.Width + .picCurve_print.Width + .picScaleP_print.Width
+                If ClipGrf IsNot Nothing Then ClipGrf.Dispose()
+                If ClipBmp IsNot Nothing Then .picClip.Image = Nothing : ClipBmp.Dispose()
                 ClipBmp = New Bitmap(.picClip.Width, .picClip.Height)
                 ClipGrf = Graphics.FromImage(ClipBmp)
                 .picClip.Image = ClipBmp
@@ -250,6 +252,8 @@ ndt:
                 ' column.
                 .picClip.Height = .picCurve.Height * 0.8
                 .picClip.Width = .picCurve.Width * 0.5
+                If ClipGrf IsNot Nothing Then ClipGrf.Dispose()
+                If ClipBmp IsNot Nothing Then .picClip.Image = Nothing : ClipBmp.Dispose()
                 ClipBmp = New Bitmap(.picClip.Width, .picClip.Height)
                 ClipGrf = Graphics.FromImage(ClipBmp)
                 .picClip.Image = ClipBmp
@@ -292,6 +296,8 @@ ndt:
             ElseIf opt_Information.Checked Then
                 .picClip.Height = .picCurve.Height * 0.8
                 .picClip.Width = .picCurve.Width * 0.5
+                If ClipGrf IsNot Nothing Then ClipGrf.Dispose()
+                If ClipBmp IsNot Nothing Then .picClip.Image = Nothing : ClipBmp.Dispose()
                 ClipBmp = New Bitmap(.picClip.Width, .picClip.Height)
                 ClipGrf = Graphics.FromImage(ClipBmp)
                 .picClip.Image = ClipBmp
@@ -368,6 +374,7 @@ ndt:
                 Clipboard.SetDataObject(.picClip.Image)
             End If
         End With
+        pn.Dispose()
         Me.Enabled = True
         ' Shown after every branch.
         MsgBox("Data sent to the Clipboard", MsgBoxStyle.Information, "")
@@ -528,6 +535,7 @@ ndt:
             ap = Get_Path(fn)
             ' This StreamWriter constructor overwrites an existing file and writes UTF-8. The
             ' whole table is built in memory first, then written in one call.
+            Err.Clear()
             swft = New IO.StreamWriter(fn)
             With swft
                 .Write(sp)
@@ -535,7 +543,11 @@ ndt:
             End With
             Me.Enabled = True
             progress.Visible = False
-            MsgBox("Data sent to:  " & sy, MsgBoxStyle.Information, "")
+            If Err.Number <> 0 Then
+                MsgBox("Data not written:  " & sy, MsgBoxStyle.Exclamation, "")
+            Else
+                MsgBox("Data sent to:  " & sy, MsgBoxStyle.Information, "")
+            End If
         End If
     End Sub
 
