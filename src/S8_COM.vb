@@ -166,7 +166,7 @@ Friend Class S8_COM
                         Rfail = Rfail + 1
                         lb_is.Text = I_CAN.Stuff(I_CAN.comHx, 8)
                         lb_is.Visible = True
-                        lb_should.Text = I_CAN.Stuff(Hex(prevRndNum), 8)
+                        lb_should.Text = I_CAN.Stuff(Hex(RndNum), 8)
                         lb_should.Visible = True
                     End If
                     TestStep += 1
