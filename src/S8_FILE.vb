@@ -1418,6 +1418,7 @@ Module S8_FILE
             Next zi
             S8_Set_Length(fi)
         Catch ex As Exception
+            S8_GBL.FileErr(fi) = Err.Number
             MsgBox("S8_ActFile_SaveAs(" & pFile & ")" & vbCrLf & vbCrLf & ex.Message, _
                 MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly)
         End Try
