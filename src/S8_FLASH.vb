@@ -272,9 +272,7 @@ Public Class S8_FLASH
                 User_modified = True
             End If
 
-            MOTfile_Read(fn)
-
-            success = True
+            success = MOTfile_Read(fn)
         End If
 
         Return success
@@ -325,7 +323,7 @@ Public Class S8_FLASH
                         stopp = CInt("&H" & inputLine.Chars(2) & inputLine.Chars(3))                             ' count Byte
                         address = CUInt("&H" & inputLine.Chars(4) & inputLine.Chars(5) & inputLine.Chars(6) & inputLine.Chars(7) & inputLine.Chars(8) & inputLine.Chars(9) & inputLine.Chars(10) & inputLine.Chars(11))
                         offset = 0
-                        For ii = 12 To stopp Step 4                                                 ' Word L-H
+                        For ii = 12 To stopp * 2 - 2 Step 4                                                 ' Word L-H
                             ' Words are stored low byte first, so the characters "3412" give
                             ' &H1234. offset advances by 2 per word, which makes address + offset
                             ' the byte address of each word.
@@ -604,6 +602,15 @@ Public Class S8_FLASH
             End If
 
         Catch ex As Exception
+            m_bUnlock = 0
+            m_bDownloadEnable = 0
+            m_ctlProgress.Visible = False
+            I_CAN.Flash_tx(0) = RESET_DLC_1
+            I_CAN.Flash_tx(1) = &H5C          'Reset to leave Flash Loader    1
+            I_CAN.flashing_expired = RealTime(0)
+            I_CAN.SendFOCAN(mi, 1920)
+            MsgBox("Download unsuccessful", MsgBoxStyle.Information)
+            cmdOpen.Visible = True
             success = False
         End Try
 
@@ -712,7 +719,7 @@ Public Class S8_FLASH
             m_ctlProgress.Visible = False
             ' On normal completion flash_error stays False, so cmdOpen remains hidden and only
             ' lbLoaded shows. After an error the user may open a file again.
-            cmdOpen.Visible = flash_error
+            cmdOpen.Visible = flash_error Or cmdOpen.Visible
         End If
     End Sub
 #End Region '==================================================================================================
