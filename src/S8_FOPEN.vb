@@ -145,6 +145,7 @@ Public Class S8_FOPEN
                 lbFiles.Text = CStr(file_cnt)
             End With
         Catch ex As Exception
+            fgFiles.ResumeLayout()
         End Try
     End Sub
     '****************************************************************************************************
