@@ -154,7 +154,7 @@ Public Class S8_FSAVE
         fgFiles.Columns(0).Width = CType(330 * cx, Integer)
         fgFiles.Columns(1).Width = CType(120 * cx, Integer)
 
-        fgFiles.Columns(1).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleLeft
+        fgFiles.Columns(0).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleLeft
         fgFiles.Columns(1).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter
 
         fgFiles.SelectionMode = DataGridViewSelectionMode.FullRowSelect
@@ -216,6 +216,9 @@ Public Class S8_FSAVE
             End With
 
         Catch ex
+
+            fgFiles.ResumeLayout()
+            MsgBox(ex.Message, MsgBoxStyle.Information, sSave.Title)
 
         End Try
 
