@@ -423,7 +423,7 @@ Module S8_GBL
                 For i = 1 To nameLen
                     ' Mid returns the rest of the string from position i, and AscW takes its first
                     ' character, so this is character i. For example, "AB" gives 65 + 66 = 131.
-                    ret = ret + (AscW(Mid(ComputerName, i)) And 255)
+                    ret = CByte((ret + (AscW(Mid(ComputerName, i)) And 255)) And 255)
                 Next
             End If
         Catch ex As Exception
