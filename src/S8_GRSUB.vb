@@ -515,10 +515,10 @@ Module S8_GRSUB
             If view = Over Then
                 m_X1 = percent_to_x(.picCurve_print, Hmach(ano).part_Xmin)
                 m_X2 = percent_to_x(.picCurve_print, Hmach(ano).part_Xmax)
-                ' The print rectangle always uses temperature scale 1's part window, whatever
-                ' part_sel is.
-                m_Y1 = percent_to_y(.picCurve_print, Hscal(ano, 1).part_Ymin)
-                m_Y2 = percent_to_y(.picCurve_print, Hscal(ano, 1).part_Ymax)
+                ' The print rectangle uses the part window of the scale selected for reading
+                ' (part_sel).
+                m_Y1 = percent_to_y(.picCurve_print, Hscal(ano, Hmach(ano).part_sel).part_Ymin)
+                m_Y2 = percent_to_y(.picCurve_print, Hscal(ano, Hmach(ano).part_sel).part_Ymax)
 
                 Crect(0).X = m_X1
                 Crect(0).Y = m_Y1
@@ -753,6 +753,10 @@ Module S8_GRSUB
         i = Hmach(ano).part_sel
         ymaxstr = Hscal(ano, i).scYmax
         yminstr = Hscal(ano, i).scYmin
+        If i = 2 Then 'Graphics for working diff
+            ymaxstr = (Math.Abs(ymaxstr) + Math.Abs(yminstr)) / 2
+            yminstr = -ymaxstr
+        End If
 
         With S8_WORK
             'Compute the real y-value
