@@ -809,6 +809,9 @@ Public Class S8_INFO
 
             ' The grid is cleared and hidden before the read, so old rows are not shown mixed with
             ' the new values.
+            Dim prevParam As Param_Record() = SIP_Param.Clone()
+            Dim prevHeader As Param_Header = SIP_Header
+            Dim prevParFile As String = myParFile
             Init_fgInfo()
 
             ' Caricamento file e tutti i parametri
@@ -821,8 +824,11 @@ Public Class S8_INFO
                 myParFile = Get_FileName(ParFile)
                 Refresh_fgInfo()
             Else
-                myParFile = ""
+                SIP_Param = prevParam
+                SIP_Header = prevHeader
+                myParFile = prevParFile
                 MsgBox("Cannot read:  " + ParFile, MsgBoxStyle.Exclamation)
+                Refresh_fgInfo()
             End If
             ' This overwrites the text set in Refresh_fgInfo, without its two leading spaces.
             lb_filename.Text = myParFile
@@ -903,11 +909,16 @@ Public Class S8_INFO
 
         End With
 
-        ' If another process holds the clipboard, the error is swallowed and the message below
-        ' still appears.
+        ' If another process holds the clipboard, the error is reported instead of the success
+        ' message.
+        Err.Clear()
         My.Computer.Clipboard.Clear()
         My.Computer.Clipboard.SetText(toClip, TextDataFormat.Text)
-        MsgBox("Text sent to the Clipboard", MsgBoxStyle.Information, "")
+        If Err.Number = 0 Then
+            MsgBox("Text sent to the Clipboard", MsgBoxStyle.Information, "")
+        Else
+            MsgBox("Cannot copy to the Clipboard", MsgBoxStyle.Exclamation, "")
+        End If
 
         cmdClip.Enabled = True
         cmdExit.Focus()
