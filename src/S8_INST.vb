@@ -515,6 +515,7 @@ Public Class S8_INST
             S8_USER.Inst(rmj).valid = S8_USER.tmpInst(rmj).valid
             S8_USER.Inst(rmj).Appar = S8_USER.tmpInst(rmj).Appar
             S8_USER.Inst(rmj).Prefix = S8_SUBS.Adjust_Filename(S8_USER.tmpInst(rmj).Prefix)
+            fgInst.Rows(rmj - 1).Cells(2).Value = S8_USER.Inst(rmj).Prefix
             For i = 0 To 31
                S8_USER.Inst(rmj).itype(i) = S8_USER.tmpInst(rmj).itype(i)
             Next i
