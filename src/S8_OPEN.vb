@@ -190,7 +190,7 @@ Public Class S8_OPEN
                     For j = 1 To 4
                         ' A file already open in one of slots 1 to 4 is hidden, so it cannot be
                         ' opened twice or deleted.
-                        If S8_USER.ActFile(j).Contains(f1.Name) And S8_USER.ActFile(j).Length = f1.FullName.Length Then
+                        If S8_USER.ActFile(j) <> "" AndAlso String.Equals(System.IO.Path.GetFullPath(S8_USER.ActFile(j)), f1.FullName, StringComparison.OrdinalIgnoreCase) Then
                             check = 0
                             Exit For
                         End If
@@ -280,10 +280,10 @@ Public Class S8_OPEN
                         If .Rows(idx).Cells(0).Value.ToString.Contains(tmpFile) Then
                             n = idx
                             .Rows(n).Cells(0).Selected = True
-                            ' Integer division gives the number of visible rows. For example, a
-                            ' height of 515 with rows of 20 gives 25, and only a match beyond that
-                            ' row scrolls the grid.
-                            If n <= .Height \ S8_GBL.row_height Then Exit For
+                            ' Integer division gives the number of visible rows below the header.
+                            ' For example, a height of 515 with a 23 px header and rows of 20
+                            ' gives 24, and only a match at index 24 or later scrolls the grid.
+                            If n < (.Height - .ColumnHeadersHeight) \ S8_GBL.row_height Then Exit For
                             .FirstDisplayedScrollingRowIndex = n
                             Exit For
                         End If
@@ -297,6 +297,9 @@ Public Class S8_OPEN
 
             End With
         Catch ex As Exception
+            fgFiles.ResumeLayout()
+            lbSipFiles.Text = cnt
+            S8_SUBS.All_MsgBox("folder not readable: " & vbCrLf & tmpPath, vbInformation, "")       ' send MessageBox to MAIN-Form
         End Try
     End Sub
 
