@@ -62,17 +62,21 @@ Module S8_PARAM
             If Sipfile.Length <> 256000 Then Exit Function
 
             ' open stream for input to SIP Parameter file
-            Ifs = New FileStream(myPathFile, FileMode.Open)
+            Ifs = New FileStream(myPathFile, FileMode.Open, FileAccess.Read)
         Else
             ' open stream for output to SIP Parameter file
             Ifs = New FileStream(myPathFile, FileMode.OpenOrCreate)
         End If
+        If Err.Number <> 0 Then Exit Function
 
         ' BinaryReader for input to SIP file
         Ir = New BinaryReader(Ifs)
         ' BinaryWriter for Output to SIP file
         Iw = New BinaryWriter(Ifs)
 
+        ' Write_String and Read_String do nothing while FailNo is nonzero, and it is shared with the
+        ' CAN and S6 code, so a newly opened file starts clear.
+        FailNo = 0
         Param_File_Open = True
     End Function
 #End Region
@@ -291,7 +295,7 @@ Module S8_PARAM
             ' accepts, even when the strings of record 1999 stop short of the end.
             Iw.Write(True)
 
-            Param_File_Write = True
+            Param_File_Write = (FailNo = 0)
 
         Catch e As Exception
             Param_File_Write = False
