@@ -196,7 +196,7 @@ Public Class S8_PID
 
                     For i As Short = 1 To 5
                         sum = CShort(cP) + cI + cD
-                        If (cboSum(i) = sum) Then Cbo.SelectedIndex = i : Exit For
+                        If (cboSum(i) = sum And cboP(i) = cP And cboI(i) = cI And cboD(i) = cD) Then Cbo.SelectedIndex = i : Exit For
                     Next
                     DataLoaded = True
                     trStep += 1
