@@ -171,7 +171,7 @@ Public Class S8_PROG
 		Dim rn As Integer = e.RowIndex
 		Dim cn As Integer = e.ColumnIndex
 
-		If rn > 19 Then Exit Sub
+		If rn < 0 Or rn > 19 Then Exit Sub
 
 		On Error Resume Next
 		With fgProg
