@@ -95,14 +95,15 @@ Friend Class S8_REC
 
     Private Sub cmdOK_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdOK.Click
         Dim file_short As String, file_long As String, file_path As String
+        Dim old_file As String
         Dim do_save As Boolean = False
         Dim i As Integer
 
         ' get actual recorder no
         Ano = S8_GBL.work_Ano
 
-        ' From here a failing step does not stop the later ones; the file write, the user-file
-        ' update and the refresh flags still run.
+        ' From here a failing step does not stop the later ones, except that a failed file write
+        ' skips the user-file update and the refresh flags.
         On Error Resume Next
 
         '       get default name for save file
@@ -187,6 +188,7 @@ Friend Class S8_REC
 
                     ' ActFile is set before the curve reset and the write, so both work on the new
                     ' file name.
+                    old_file = S8_USER.ActFile(Ano)
                     S8_USER.ActFile(Ano) = file_long
 
                     '       clear the value array
@@ -194,6 +196,11 @@ Friend Class S8_REC
 
                     '       write data file
                     S8_FILE.S8_ActFile_Write(Ano, file_long, True)
+                    If S8_GBL.FileErr(Ano) <> 0 Then
+                        S8_USER.ActFile(Ano) = old_file
+                        MsgBox("Could not write the file:  " + file_long, MsgBoxStyle.Exclamation, "")
+                        Exit Sub
+                    End If
 
                     '       update user-file
                     S8_USER.USER_Write_File()
