@@ -347,6 +347,7 @@ Public Class S8_SAVE
     End Sub
 
     Private Sub optDefault_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optDefault.CheckedChanged
+        On Error Resume Next
         If FormLoaded = False Then Exit Sub
 
         ' One click changes both radio buttons. This check lets only the first handler refresh the
@@ -359,6 +360,7 @@ Public Class S8_SAVE
     End Sub
 
     Private Sub optUser_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optUser.CheckedChanged
+        On Error Resume Next
         If FormLoaded = False Then Exit Sub
 
         If DefaultSelected = optUser.Checked Then
