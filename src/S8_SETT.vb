@@ -203,6 +203,8 @@ Public Class S8_SETT
                                    MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.No Then
                         Exit Sub
                     End If
+                    exit_check = False
+                    If step_by_step Then USER_Write_File()
                 End If
                 Me.Close()
         End Select
@@ -216,6 +218,7 @@ Public Class S8_SETT
     Private Sub cmdOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOK.Click
         If Not step_by_step Then
             ' Collects the page on screen before saving; datStatus 100 marks the setup as done.
+            If cmdSetup2.BackColor = TabIsSel AndAlso Not get_Setup2() Then Exit Sub
             Check_and_get()
             datStatus = 100
         End If
@@ -331,7 +334,7 @@ Public Class S8_SETT
             InterfaceNo = tmpInterfaceNo
         End If
         If Driver_modi Then
-            Peak_valid = tmpPeak_valid
+            Peak_valid = tmpPeak_valid Or Peak_valid
         End If
         If CAN_modi Then
             Device_ID = tmpDevice_ID
@@ -762,14 +765,15 @@ Public Class S8_SETT
                 Else
                     arg = "/exenoui /qn+ ADDLOCAL=CPL_32,F_PNP_32BITS,F_PCANBASIC"
                 End If
-                Dim procS = Process.Start(fn, arg)
-                ' Waits at most 60000 ms (60 s). On timeout it returns False, and the installer
-                ' may still be running.
-                If Not procS.WaitForExit(60000) Then
-                    MsgBox("Peak-Driver not installed ?" & vbCrLf & _
-                           "Try again with another system setting.", MsgBoxStyle.Question)
-                    Exit Function
-                End If
+                Using procS = Process.Start(fn, arg)
+                    ' Waits at most 60000 ms (60 s). On timeout it returns False, and the installer
+                    ' may still be running.
+                    If Not procS.WaitForExit(60000) Then
+                        MsgBox("Peak-Driver not installed ?" & vbCrLf & _
+                               "Try again with another system setting.", MsgBoxStyle.Question)
+                        Exit Function
+                    End If
+                End Using
                 ' Success is judged by checking the driver again, not by the installer's exit
                 ' code.
                 I_PEAK.pVersion = I_PEAK.Check_Peak()
