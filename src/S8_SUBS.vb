@@ -860,8 +860,9 @@ Module S8_SUBS
 
     ''' <summary>
     ''' This is roughly the reverse of Hex_to_Characters. The trimmed text is padded on the left
-    ''' with spaces to four characters, and only the first four are used. Their codes are joined in
-    ''' order as hex and read as one 32-bit value. For example, "AB" becomes "  AB", which gives
+    ''' with spaces to four characters, and only the first four are used. The low byte of each code
+    ''' is written as two hex digits, and these are joined in order and read as one 32-bit value.
+    ''' For example, "AB" becomes "  AB", which gives
     ''' &amp;H20204142. A value with the top bit set comes back negative, because Convert.ToInt32
     ''' with base 16 reads it as two's complement.
     ''' </summary>
@@ -879,10 +880,10 @@ Module S8_SUBS
             txt = txt.PadLeft(4, " ")
         End If
 
-        i1 = Hex(AscW(txt.Substring(0, 1)))
-        i1 += Hex(AscW(txt.Substring(1, 1)))
-        i1 += Hex(AscW(txt.Substring(2, 1)))
-        i1 += Hex(AscW(txt.Substring(3, 1)))
+        i1 = Hex(AscW(txt.Substring(0, 1)) And &HFF).PadLeft(2, "0"c)
+        i1 += Hex(AscW(txt.Substring(1, 1)) And &HFF).PadLeft(2, "0"c)
+        i1 += Hex(AscW(txt.Substring(2, 1)) And &HFF).PadLeft(2, "0"c)
+        i1 += Hex(AscW(txt.Substring(3, 1)) And &HFF).PadLeft(2, "0"c)
 
         Characters_to_Long = Convert.ToInt32(i1, 16)
 
@@ -1398,8 +1399,12 @@ Module S8_SUBS
 
         panelLinearGradientBrush = New LinearGradientBrush(panelColorRectangle, c1, c2, Orientation)
         panelColorGraphics.FillRectangle(panelLinearGradientBrush, panelColorRectangle)
+        panelLinearGradientBrush.Dispose()
+        panelColorGraphics.Dispose()
 
+        Dim oldImage As Image = myPanel.BackgroundImage
         myPanel.BackgroundImage = panelColorImage
+        If oldImage IsNot Nothing Then oldImage.Dispose()
 
     End Sub
 
@@ -1432,8 +1437,12 @@ Module S8_SUBS
         ' myRect of zero size makes the brush constructor throw.
         panelLinearGradientBrush = New LinearGradientBrush(myRect, c1, c2, Orientation)
         panelColorGraphics.FillRectangle(panelLinearGradientBrush, myRect)
+        panelLinearGradientBrush.Dispose()
+        panelColorGraphics.Dispose()
 
+        Dim oldImage As Image = myPanel.BackgroundImage
         myPanel.BackgroundImage = panelColorImage
+        If oldImage IsNot Nothing Then oldImage.Dispose()
 
     End Sub
 
@@ -1465,8 +1474,12 @@ Module S8_SUBS
 
         panelLinearGradientBrush = New LinearGradientBrush(panelColorRectangle, c1, c2, Orientation)
         panelColorGraphics.FillRectangle(panelLinearGradientBrush, panelColorRectangle)
+        panelLinearGradientBrush.Dispose()
+        panelColorGraphics.Dispose()
 
+        Dim oldImage As Image = myForm.BackgroundImage
         myForm.BackgroundImage = panelColorImage
+        If oldImage IsNot Nothing Then oldImage.Dispose()
 
     End Sub
 
@@ -1662,7 +1675,7 @@ Module S8_SUBS
 
     Public Function Round_2(ByVal Mv As Double) As Double
         Try
-            Return CSng(Int(0.5 + Mv * 100)) / 100
+            Return Int(0.5 + Mv * 100) / 100
         Catch ex As Exception
             Return (0)
         End Try
@@ -1733,8 +1746,10 @@ Module S8_SUBS
         Dim fname As String = Get_FileName(sFile)
 
         If fname <> "" Then
-            ' GetFullPath resolves a relative path against the current directory.
-            Return Replace(System.IO.Path.GetFullPath(PathFile), fname, "")
+            ' GetFullPath resolves a relative path against the current directory. Only the file
+            ' name at the end is cut off, so a folder of the same name stays.
+            Dim fullName As String = System.IO.Path.GetFullPath(PathFile)
+            Return fullName.Substring(0, fullName.Length - System.IO.Path.GetFileName(fullName).Length)
         ElseIf PathFile <> "" Then
             Return (System.IO.Path.GetFullPath(PathFile))
         Else
