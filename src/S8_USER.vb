@@ -77,6 +77,7 @@ Module S8_USER
             Return
         End If
         Try
+            If File.Exists(f_name) AndAlso (File.GetAttributes(f_name) And FileAttributes.ReadOnly) = FileAttributes.ReadOnly Then File.SetAttributes(f_name, FileAttributes.Normal)
             fms = New FileStream(f_name, FileMode.OpenOrCreate)
             ms = New MemoryStream(User_length_80)
             w = New BinaryWriter(ms)
@@ -211,7 +212,6 @@ Module S8_USER
             ms.Position = 0
             w.Write(datChecksum)
 
-            If File.GetAttributes(f_name) = FileAttributes.ReadOnly Then File.SetAttributes(f_name, FileAttributes.Normal)
             ms.WriteTo(fms)
             User_modified = False
         Catch ex As Exception
@@ -444,7 +444,7 @@ Module S8_USER
             For i = 0 To 4
                 ' Entries without ".SIP" are cleared without marking the settings modified; only a
                 ' missing .SIP file sets User_modified.
-                If ActFile(i).ToUpper.Contains(".SIP") Then
+                If ActFile(i) IsNot Nothing AndAlso ActFile(i).ToUpper.Contains(".SIP") Then
                     If Not File.Exists(ActFile(i)) Then
                         ActFile(i) = ""
                         User_modified = True
