@@ -526,6 +526,8 @@ ciao:
 						End If
 					Else
 						'-- send falsch !
+						fg.Rows(row).Cells(col).Value = edit_value
+						MsgBox("No connection ?", MsgBoxStyle.Information, "Check")
 					End If
 				Case "2"
 					If col = 2 Then
@@ -542,6 +544,8 @@ ciao:
 						End If
 					Else
 						'-- send falsch !
+						fg.Rows(row).Cells(col).Value = edit_value
+						MsgBox("No connection ?", MsgBoxStyle.Information, "Check")
 					End If
 				Case "4"
 					If col = 2 Then
@@ -558,6 +562,8 @@ ciao:
 						End If
 					Else
 						'-- send falsch !
+						fg.Rows(row).Cells(col).Value = edit_value
+						MsgBox("No connection ?", MsgBoxStyle.Information, "Check")
 					End If
 				Case "4f"
 					If col = 2 Then
@@ -574,6 +580,8 @@ ciao:
 						End If
 					Else
 						'-- send falsch !
+						fg.Rows(row).Cells(col).Value = edit_value
+						MsgBox("No connection ?", MsgBoxStyle.Information, "Check")
 					End If
 			End Select
 			Exit Sub
