@@ -261,8 +261,7 @@ Partial Public Class S8_WORK
                     picCurve.Cursor = Cursors.Default
                     ' Moves the pointer to the horizontal centre of the graph, 10 pixels above its
                     ' bottom edge, ready for placing the text.
-                    Cursor.Position = New Point(Me.Location.X + TabWork.Location.X + picCurve.Location.X + picCurve.Width \ 2,
-                                                Me.Location.Y + TabWork.Location.Y + picCurve.Location.Y + picCurve.Height - 10)
+                    Cursor.Position = picCurve.PointToScreen(New Point(picCurve.Width \ 2, picCurve.Height - 10))
                     m_tool = 52
                 ElseIf cmdOver.Visible Then
                     cmdOver_Click(cmdOver, New System.EventArgs)
