@@ -188,7 +188,7 @@ Partial Public Class S8_WORK
             ' Make sure the ranges are as expected.
 
             If Not (S8_SUBS.Check_Range("setpoint  [°C]", tmpWiso, Llim + 20, Ulim - 20)) Then
-                tmpWiso = tmpUlim - 20
+                tmpWiso = Ulim - 20
 
                 txt_Wiso.Text = VB.Format(tmpWiso, "####0.0")
             End If
