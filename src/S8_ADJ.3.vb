@@ -549,8 +549,7 @@ Partial Public Class S8_ADJ
                         minlim = -10
                         maxlim = 10
                         If Pr_BS < minlim Or Pr_BS > maxlim Then
-                            Me.Text = "range: " & minlim & " ..." & maxlim
-                            MsgBox(Me.Text, MsgBoxStyle.Information, "lower reading")
+                            MsgBox("range: " & minlim & " ..." & maxlim, MsgBoxStyle.Information, "lower reading")
                             adj_step = Pr_type_ok
                         End If
                         Pr_FS = GetNumber(txt_FS.Text)
@@ -560,8 +559,7 @@ Partial Public Class S8_ADJ
                         If minlim < 1 Then minlim = 1
                         maxlim = 1000
                         If (Pr_FS < minlim Or Pr_FS > maxlim) Then
-                            Me.Text = "range: " & minlim & " ..." & maxlim
-                            MsgBox(Me.Text, MsgBoxStyle.Information, "full scale (20mA)")
+                            MsgBox("range: " & minlim & " ..." & maxlim, MsgBoxStyle.Information, "full scale (20mA)")
                             adj_step = Pr_type_ok
                         End If
 
