@@ -132,9 +132,10 @@ Public Class S8_FOPEN
                         If .Rows(rr).Cells(0).Value.ToString.Contains(filnam) Then
                             row_sel = rr
                             .Rows(row_sel).Cells(0).Selected = True
-                            ' Only scroll when the row lies below the visible rows. For example, a
-                            ' height of 608 and a row height of 20 gives 608 \ 20 = 30 rows.
-                            If row_sel <= .Height \ row_height Then Exit For
+                            ' Only scroll when the row lies below the rows visible under the
+                            ' header. For example, a height of 608 with a 32 px header and rows of
+                            ' 20 gives 28 rows, so a match at index 28 or later scrolls the grid.
+                            If row_sel < (.Height - .ColumnHeadersHeight) \ row_height Then Exit For
                             .FirstDisplayedScrollingRowIndex = row_sel
                             Exit For
                         End If
