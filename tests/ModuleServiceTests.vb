@@ -193,6 +193,15 @@ Public Class ModuleServiceTests
         Assert.True(f.lbLoaded.Visible)
         Assert.Equal("5", f.fg.Rows(0).Cells(2).Value)
         f.Close()
+
+        ' The S3 record at FFFF7FE0 holds board, flash ID and revision, words low byte first
+        Dim header = Path.Combine(TestEnv.NewDir(), "C_SIP.mot")
+        File.WriteAllLines(header, {"S30BFFFF7FE00100020045034C"})
+        f = New S8_FLASH()
+        f.Show()
+        Assert.True(f.MOTfile_Read(header))
+        Assert.Equal("0345", f.fgMot.Rows(1).Cells(3).Value)
+        f.Close()
     End Sub
 
     <Fact>

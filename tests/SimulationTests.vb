@@ -169,7 +169,7 @@ Public Class SimulationTests
         Dim f As New S8_INST()
         f.Show()
         System.Windows.Forms.Application.DoEvents()
-        TypeInto(f.fgInst, 0, 1, "Oven") : TypeInto(f.fgInst, 0, 2, "OV")
+        TypeInto(f.fgInst, 0, 1, "Oven") : TypeInto(f.fgInst, 0, 2, "OV-1")   ' saved as "OV_1", which the grid then shows, so closing asks nothing
         tmpInst(1).itype(0) = iCtrl : tmpInst(1).itype(4) = iTemp
         Using answer As New BoxAnswerer()
             ' Without an R the row is refused with a second box, and nothing is written.
@@ -207,7 +207,7 @@ Public Class SimulationTests
         StartState()
         InstallUnitA()
         work_Ano = 1
-        SetFun(1, 16, FUN_cP_1, 2.0F) : SetFun(1, 16, FUN_cI_1, 300S) : SetFun(1, 16, FUN_cD_1, 20S)
+        SetFun(1, 16, FUN_cP_1, 2.0F) : SetFun(1, 16, FUN_cI_1, 300S) : SetFun(1, 16, FUN_cD_1, 131S)   ' the sum of preset 2, other values
         Dim f As New S8_PID()
         f.Show()
         ' The main timer drives the dialog's steps through its Trigger colour.
