@@ -85,7 +85,7 @@ Public Class ALL_INFO
 
         On Error Resume Next
 
-        Dim row_height As Double
+        Dim percent_width As Double
 
 #Region "init Info - datagridview"
 
@@ -93,7 +93,7 @@ Public Class ALL_INFO
         With fgInfo
 
             ' columne width
-            row_height = .Width / 100
+            percent_width = .Width / 100
 
             ' The grid is hidden and suspended here and Refresh_fgInfo shows and resumes it, so
             ' that call must follow this one.
@@ -103,8 +103,8 @@ Public Class ALL_INFO
             .Rows.Clear()
 
             ' columne width ( 2 columns )
-            .Columns(0).Width = CInt(40 * row_height)   '  column 1 = titel ( 40% of width )
-            .Columns(1).Width = CInt(60 * row_height)   '  column 2 = data  ( 60% of width )
+            .Columns(0).Width = CInt(40 * percent_width)   '  column 1 = titel ( 40% of width )
+            .Columns(1).Width = CInt(60 * percent_width)   '  column 2 = data  ( 60% of width )
 
 
         End With
