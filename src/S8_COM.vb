@@ -11,7 +11,6 @@ Friend Class S8_COM
     Dim prev_psw As Integer
     Dim TestStep As Integer
     Dim RndNum As Short
-    Dim prevRndNum As Short
     Dim ReadCycles As Integer
     Dim WriteCycles As Integer
     Dim Rcom As Integer
@@ -141,7 +140,6 @@ Friend Class S8_COM
         On Error Resume Next
         Select Case TestStep
             Case 0
-                prevRndNum = RndNum
                 ' Rnd() is in [0,1), so the value lies between -15000 and 15000 and fits a Short.
                 ' For example, 0.5 gives 0.
                 RndNum = (30000 * Rnd()) - 15000
