@@ -620,14 +620,14 @@ Public Class S8_FLASH
     Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         Dim new_time As Long
         Dim success As Boolean
-        Dim flash_error As Boolean
+        Dim transfer_failed As Boolean
         Dim msecs, minutes, seconds As Long
         Dim curr_clockTime As Date
 
         If Not FormLoaded Then Exit Sub
 
         success = True                                               ' 2016
-        flash_error = False
+        transfer_failed = False
 
         ' The timer stays off while a tick runs, because MsgBox pumps messages and would otherwise
         ' let further ticks start. It is switched on again only when success stays True.
@@ -663,15 +663,15 @@ Public Class S8_FLASH
                                     success = TransferData()
                                 Case ERASE_ERR
                                     MsgBox("Erase error", MsgBoxStyle.Information)
-                                    flash_error = True
+                                    transfer_failed = True
                                     success = False
-                                Case S8_FLASH.FLASH_ERROR   ' the reply code, not the local flash_error (names are case-blind)
+                                Case FLASH_ERROR
                                     MsgBox("Flash error", MsgBoxStyle.Information)
-                                    flash_error = True
+                                    transfer_failed = True
                                     success = False
                                 Case Else
                                     MsgBox("Download unsuccessful", MsgBoxStyle.Information)
-                                    flash_error = True
+                                    transfer_failed = True
                                     success = False
                             End Select
                     End Select
@@ -707,7 +707,7 @@ Public Class S8_FLASH
                     success = True
                 Else
                     MsgBox("No answer from CPU." & Chr(13) & Chr(10) & "Please try it again.", MsgBoxStyle.Information)
-                    flash_error = True
+                    transfer_failed = True
                     success = False
                 End If
             End If
@@ -717,9 +717,9 @@ Public Class S8_FLASH
             Timer1.Enabled = True
         Else
             m_ctlProgress.Visible = False
-            ' On normal completion flash_error stays False, so cmdOpen remains hidden and only
-            ' lbLoaded shows. After an error the user may open a file again.
-            cmdOpen.Visible = flash_error Or cmdOpen.Visible
+            ' On normal completion transfer_failed stays False, so cmdOpen remains hidden and only
+            ' lbLoaded shows. After an error, here or in TransferData, the user may open a file again.
+            cmdOpen.Visible = transfer_failed Or cmdOpen.Visible
         End If
     End Sub
 #End Region '==================================================================================================
