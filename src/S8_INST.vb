@@ -412,8 +412,8 @@ Public Class S8_INST
    Private Sub cmdOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdOK.Click
 
       Dim i As Integer
-      Dim rmk As Integer() = New Integer(4) {}
-      Dim png As Integer() = New Integer(4) {}
+      Dim c_count As Integer() = New Integer(4) {}
+      Dim r_count As Integer() = New Integer(4) {}
 
       On Error Resume Next
 
@@ -452,18 +452,18 @@ Public Class S8_INST
          ' C (itype 1) and R (itype 2) are counted over all 32 entries, not just the 18 shown. The
          ' arrays have size 5 and are indexed 1 to 4, so index 0 stays unused.
          For rmj = 1 To 4                 ' default  =  no CRMP -input is found
-            rmk(rmj) = 0
-            png(rmj) = 0
+            c_count(rmj) = 0
+            r_count(rmj) = 0
             For i = 0 To 31
                If S8_USER.tmpInst(rmj).itype(i) = 1 Then       '   'C'
-                  rmk(rmj) += 1
+                  c_count(rmj) += 1
                End If
                If S8_USER.tmpInst(rmj).itype(i) = 2 Then       '   'R'
-                  png(rmj) += 1
+                  r_count(rmj) += 1
                End If
             Next i
             ' the entry is valid  if  exact one 'C' and one 'R' is found
-            S8_USER.tmpInst(rmj).valid = (rmk(rmj) = 1) And (png(rmj) = 1)
+            S8_USER.tmpInst(rmj).valid = (c_count(rmj) = 1) And (r_count(rmj) = 1)
          Next rmj
 
          ' A row with an empty name or an empty prefix is invalid, even if its C and R marks are
