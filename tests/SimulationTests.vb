@@ -1,7 +1,7 @@
 Imports System.Threading
 
 ''' <summary>
-''' Issue 3: the simulated apparatus, installation, settings and the controller, through the
+''' The simulated apparatus, installation, settings and the controller, through the
 ''' program's own modules and forms.
 ''' </summary>
 Public Class SimulationTests
@@ -33,7 +33,7 @@ Public Class SimulationTests
     End Function
 
     ''' <summary>
-    ''' Unit A as the issue installs it: C1, T5, R6, T7.
+    ''' Unit A with the default installation's C1, T5, R6 and T7.
     ''' </summary>
     Friend Shared Sub InstallUnitA()
         Inst(1).valid = True : Inst(1).Appar = "Oven" : Inst(1).Prefix = "OV"
