@@ -108,6 +108,7 @@ Public Class ModuleServiceTests
         SIP_Param_Assignments()
         SIP_Param(300).vInt32 = 77
         Dim head As New Param_Header With {.company = "ACME", .signature = "J. Doe"}
+        S8_GBL.FailNo = 1   ' as a refused S6 file leaves it
         Assert.True(Param_File_Write(fn, ModType.Mbase, head, SIP_Param))
         Assert.Equal(256000L, New FileInfo(fn).Length)
 
