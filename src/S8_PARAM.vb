@@ -71,8 +71,8 @@ Module S8_PARAM
 
         ' BinaryReader for input to SIP file
         Ir = New BinaryReader(Ifs)
-        ' BinaryWriter for Output to SIP file
-        Iw = New BinaryWriter(Ifs)
+        ' BinaryWriter for Output to SIP file; a stream opened for reading takes none
+        If Write Then Iw = New BinaryWriter(Ifs)
 
         ' Write_String and Read_String do nothing while FailNo is nonzero, and it is shared with the
         ' CAN and S6 code, so a newly opened file starts clear.
