@@ -2070,6 +2070,8 @@ Friend Module I_CAN
                 comm = CAN.comm
             ElseIf commState = cSimulated Then
                 comm = ok
+            Else
+                comm = failcom
             End If
             '
             ' return code

@@ -110,6 +110,10 @@ Public Class PeakTests
 
     <Fact>
     Public Sub StartWithAWrongIDFindsNoDevice()
+        Open()
+        Assert.True(SendCommand(16, 3S, 616, 0))
+        CommClose_CAN()
+        Assert.False(SendCommand(16, 3S, 616, 0))   ' the closed link sends nothing
         CommOpen_CAN(devno + 1)
         Assert.Equal(COM_is_closed, FailNo)
         Assert.Equal("CAN-device  <" & (devno + 1) & ">  not found !", FailText)
